@@ -1,0 +1,49 @@
+Partial Class frmProjeto
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkBxMestreSincLeds As System.Windows.Forms.CheckBox
+    Friend WithEvents lblDelay485 As System.Windows.Forms.Label
+    Friend WithEvents txtBxDelay485 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btImportarExcel As System.Windows.Forms.Button
+    Friend WithEvents pgBrTempoOperacao As System.Windows.Forms.ProgressBar
+    Friend WithEvents OFDLocalExcel As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents chkBxIRIGB As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbBxLedFalha As System.Windows.Forms.ComboBox
+    Friend WithEvents chkBxLedFalha As System.Windows.Forms.CheckBox
+    Friend WithEvents rdBtOrientationRight As System.Windows.Forms.RadioButton
+    Friend WithEvents rdBtOrientationCenter As System.Windows.Forms.RadioButton
+    Friend WithEvents rdBtOrientationLeft As System.Windows.Forms.RadioButton
+    Friend WithEvents chkBxShowDescription As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxShowTag As System.Windows.Forms.CheckBox
+    Friend WithEvents imgLstTeclado3011D As System.Windows.Forms.ImageList
+    Friend WithEvents lblCurrentFormation As System.Windows.Forms.Label
+    Friend WithEvents btChangeFormation As System.Windows.Forms.Button
+    Friend WithEvents btExportToXFDF As System.Windows.Forms.Button
+    Friend WithEvents FBDSaveXFDF As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents imgLstTeclado3011E As System.Windows.Forms.ImageList
+    Friend WithEvents pnAlarmeAlimentacao As System.Windows.Forms.Panel
+    Friend WithEvents pnComunicacao As System.Windows.Forms.Panel
+    Friend WithEvents tbPgReles As System.Windows.Forms.TabPage
+    Friend WithEvents chkBxRCX6QLQS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX6Q As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX5QLQS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX4QLQS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX5Q As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX4Q As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX6Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX4Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxRCX5Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents pnDivisa4 As System.Windows.Forms.Panel
+    Friend WithEvents chkBxE1QLQS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE1Q As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE5Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE4Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE3Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE2Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE1Energ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE9QLQS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE9Q As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE8QLQS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBxE8Q As System.Windows.Forms.CheckBox
+End Class
