@@ -3,7 +3,7 @@ using System.Windows.Forms;
 using Microsoft.CSharp;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
-using GardeVel.CustomTip;
+using static GardeVel.CustomTip;
 using System;
 
 namespace DemoRelease
@@ -624,8 +624,16 @@ namespace DemoRelease
 
 		private void Command9_Click(System.Object eventSender, System.EventArgs eventArgs)
 		{
+			try
+			{
 			string file = Module1.AppPath + "balloons.pdf";
 			System.Diagnostics.Process.Start(file);
+			}
+			catch (Exception exc)
+			{
+				System.Exception ex = exc;
+				Interaction.MsgBox(ex.Message, 0, null);
+			}
 		}
 
 
@@ -675,10 +683,18 @@ namespace DemoRelease
 			bool shown;
 			int R;
 
-			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtTitle, "Please enter a" + "\r\n" + "tooltip title here", Conversions.ToBoolean(Interaction.IIf(optBalloon.Checked, true, false)), "Title Field", picBackColor.BackColor, picForeColor.BackColor, (GardeVel.CustomTip.ToolTipIcon)Interaction.IIf(optInfo.Checked, GardeVel.CustomTip.ToolTipIcon.Info, Interaction.IIf(optWarn.Checked, GardeVel.CustomTip.ToolTipIcon.Warning, GardeVel.CustomTip.ToolTipIcon.Error)), chkShadow.Checked, true, Conversions.ToByte(txtOpacity.Text), Module1.MyFont, Module1.AppPath + "help.ico", Module1.AppPath + "enter.wav");
+			try
+			{
+			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtTitle, "Please enter a" + "\r\n" + "tooltip title here", Conversions.ToBoolean(Interaction.IIf(optBalloon.Checked, true, false)), "Title Field", picBackColor.BackColor, picForeColor.BackColor, (GardeVel.CustomTip.ToolTipIcon)Interaction.IIf(optInfo.Checked, GardeVel.CustomTip.ToolTipIcon.balInfo, Interaction.IIf(optWarn.Checked, GardeVel.CustomTip.ToolTipIcon.balWarning, GardeVel.CustomTip.ToolTipIcon.balError)), chkShadow.Checked, true, Conversions.ToByte(txtOpacity.Text), Module1.MyFont, Module1.AppPath + "help.ico", Module1.AppPath + "enter.wav");
 
 
 			shown = Module1.BalloonOCX1.ShowToolTipCentered(txtTitle, 1);
+			}
+			catch (Exception exc)
+			{
+				System.Exception ex = exc;
+				Interaction.MsgBox(ex.Message, 0, null);
+			}
 
 		}
 
@@ -702,10 +718,19 @@ namespace DemoRelease
 			bool shown;
 			int R;
 
-			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtOpacity, "Welcome to" + "\r\n" + "Balloon Tooltips .NET", true, "Welcome", picBackColor.BackColor, picForeColor.BackColor, GardeVel.CustomTip.ToolTipIcon.None, true, false, (byte)255, Module1.MyFont, Module1.AppPath + "info.ico", Module1.AppPath + "welcome.wav");
+			try
+			{
+			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtOpacity, "Welcome to" + "\r\n" + "Balloon Tooltips .NET", true, "Welcome", picBackColor.BackColor, picForeColor.BackColor, GardeVel.CustomTip.ToolTipIcon.balNone, true, false, (byte)255, Module1.MyFont, Module1.AppPath + "info.ico", Module1.AppPath + "welcome.wav");
 
 
 			shown = Module1.BalloonOCX1.ShowToolTipCentered(txtOpacity, 1);
+			}
+			catch (Exception exc)
+			{
+				System.Exception ex = exc;
+				Loaded = true;
+				Interaction.MsgBox(ex.Message, 0, null);
+			}
 
 			Loaded = true;
 		}
@@ -721,10 +746,18 @@ namespace DemoRelease
 			bool shown;
 			int R;
 
-			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtTitle, "This is a non-modal tooltip." + "\r\n" + "Move the mouse cursor over this" + "\r\n" + "tooltip to close it", true, "Non-modal Tooltip", picBackColor.BackColor, picForeColor.BackColor, (GardeVel.CustomTip.ToolTipIcon)Interaction.IIf(optInfo.Checked, GardeVel.CustomTip.ToolTipIcon.Info, Interaction.IIf(optWarn.Checked, GardeVel.CustomTip.ToolTipIcon.Warning, GardeVel.CustomTip.ToolTipIcon.Error)), chkShadow.Checked, true, Conversions.ToByte(txtOpacity.Text), Module1.MyFont, Module1.AppPath + "help.ico");
+			try
+			{
+			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtTitle, "This is a non-modal tooltip." + "\r\n" + "Move the mouse cursor over this" + "\r\n" + "tooltip to close it", true, "Non-modal Tooltip", picBackColor.BackColor, picForeColor.BackColor, (GardeVel.CustomTip.ToolTipIcon)Interaction.IIf(optInfo.Checked, GardeVel.CustomTip.ToolTipIcon.balInfo, Interaction.IIf(optWarn.Checked, GardeVel.CustomTip.ToolTipIcon.balWarning, GardeVel.CustomTip.ToolTipIcon.balError)), chkShadow.Checked, true, Conversions.ToByte(txtOpacity.Text), Module1.MyFont, Module1.AppPath + "help.ico");
 
 
 			shown = Module1.BalloonOCX1.ShowToolTipCentered(txtTitle, 0);
+			}
+			catch (Exception exc)
+			{
+				System.Exception ex = exc;
+				Interaction.MsgBox(ex.Message, 0, null);
+			}
 
 		}
 

@@ -10,7 +10,7 @@ Partial Friend Class TooltipWindow
 	End Function
 
 	<DllImport("user32", CharSet:=CharSet.Ansi, ExactSpelling:=True, SetLastError:=True)> _
-	Private Shared Function ClientToScreen(ByVal p0 As Integer, ByVal p1 As ScreenPoint) As Integer
+	Private Shared Function ClientToScreen(ByVal p0 As Integer, ByRef p1 As ScreenPoint) As Integer
 	End Function
 
 	Private hooked As Boolean = True
