@@ -11,7 +11,7 @@ Public Class Envio
     ''' </summary>
     Public BytesRx() As Byte
     ''' <summary>
-    ''' Nothing in this class sets this to True; fcFecharPortaComunicacao only clears it.
+    ''' Set by fcAbrirPortaComunicacao and cleared by fcFecharPortaComunicacao.
     ''' </summary>
     Private boolIsOpened As Boolean = False
 
@@ -23,6 +23,44 @@ Public Class Envio
             boolIsOpened = Value
         End Set
     End Property
+
+    ''' <summary>
+    ''' Opens the port of the saved settings (PortaComunicacao, Velocidade, Paridade, BitsDados,
+    ''' StopBits). While it is open the port settings can't change and the clock can be set.
+    ''' </summary>
+    Public Function fcAbrirPortaComunicacao() As Boolean
+        Try
+            DLLME3011NET_111027.AbrirPortaComunicacao(PortaComunicacao, Velocidade, Paridade, BitsDados, StopBits)
+            boolIsOpened = True
+            If UsuarioAtual.AjusteRelogio = 1 Then
+                [Global].frmPrincipalEX.mnuItAjusteRelogio.Enabled = True
+            Else
+                [Global].frmPrincipalEX.mnuItAjusteRelogio.Enabled = False
+            End If
+            [Global].frmPrincipalEX.mnuItCom.Enabled = False
+            [Global].frmPrincipalEX.TBBtPortaCom.ImageIndex = 4
+            [Global].frmPrincipalEX.TBBtPortaCom.ToolTipText = vetTextosIdioma(126)
+
+            [Global].frmPrincipalEX.SBPAviso.Text = vetTextosIdioma(18) & ": " & vetTextosIdioma(126)
+
+            Return True
+        Catch thEx As System.Threading.ThreadAbortException
+            Return False
+        Catch Ex As Exception
+            Select Case Ex.Message
+                Case "003", "004"
+                    [Global].frmPrincipalEX.SBPAviso.Text = vetTextosIdioma(18) & ": " & vetTextosIdioma(200) & " > " & Ex.Message
+                Case Else
+                    MsgBox(Ex.Message, MsgBoxStyle.Critical, strNomeSoftware)
+                    With New IO.StreamWriter(g_DataFilesFolder & "\error.log", True, New System.Text.UnicodeEncoding)
+                        .WriteLine(Now() & "  -  " & Ex.ToString)
+                        .Close()
+                    End With
+            End Select
+
+            Return False
+        End Try
+    End Function
 
     Public Function fcFecharPortaComunicacao() As Boolean
         Try

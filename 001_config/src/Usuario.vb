@@ -35,7 +35,7 @@ Public Class Usuario
     ByVal ExcluirProjeto As Integer, ByVal ImportarProjeto As Integer, ByVal ExportarProjeto As Integer, _
     ByVal SalvarProjeto As Integer, ByVal SalvarComoProjeto As Integer, _
     ByVal EditarProjetoPadrao As Integer, ByVal NovoUsuario As Integer, _
-    ByVal EditarUsuario As Integer, ByVal ExcluirUsuario1 As Integer, ByVal EditarComunicacao As Integer, _
+    ByVal EditarUsuario As Integer, ByVal ExcluirUsuario As Integer, ByVal EditarComunicacao As Integer, _
     ByVal AjusteRelogio As Integer, ByVal EntrarModoConfig As Integer, _
     ByVal EditarConfigVisuaisPontos As Integer, ByVal ApagarEEProm As Integer, ByVal ObterDados As Integer, _
     ByVal EnviarDados As Integer, ByVal ValorPadrao As Integer, ByVal EditarFormacao As Integer, _
@@ -56,7 +56,7 @@ Public Class Usuario
         Me.EditarProjetoPadrao = EditarProjetoPadrao
         Me.NovoUsuario = NovoUsuario
         Me.EditarUsuario = EditarUsuario
-        Me.ExcluirUsuario1 = ExcluirUsuario1
+        Me.ExcluirUsuario = ExcluirUsuario
         Me.EditarComunicacao = EditarComunicacao
         Me.AjusteRelogio = AjusteRelogio
         Me.EntrarModoConfig = EntrarModoConfig
@@ -202,7 +202,7 @@ Public Class Usuario
         End Get
     End Property
 
-    Property ExcluirUsuario1() As Integer
+    Property ExcluirUsuario() As Integer
         Set(ByVal Value As Integer)
             intExcluirUsuario = Value
         End Set
@@ -397,7 +397,7 @@ Public Class Usuario
             Comando.Parameters.Item("@EditarProjetoPadrao").Value = EditarProjetoPadrao
             Comando.Parameters.Item("@NovoUsuario").Value = NovoUsuario
             Comando.Parameters.Item("@EditarUsuario").Value = EditarUsuario
-            Comando.Parameters.Item("@ExcluirUsuario").Value = ExcluirUsuario1
+            Comando.Parameters.Item("@ExcluirUsuario").Value = ExcluirUsuario
             Comando.Parameters.Item("@EditarComunicacao").Value = EditarComunicacao
             Comando.Parameters.Item("@AjusteRelogio").Value = AjusteRelogio
             Comando.Parameters.Item("@EntrarModoConfig").Value = EntrarModoConfig
@@ -491,7 +491,7 @@ Public Class Usuario
             Comando.Parameters.Item("@EditarProjetoPadrao").Value = EditarProjetoPadrao
             Comando.Parameters.Item("@NovoUsuario").Value = NovoUsuario
             Comando.Parameters.Item("@EditarUsuario").Value = EditarUsuario
-            Comando.Parameters.Item("@ExcluirUsuario").Value = ExcluirUsuario1
+            Comando.Parameters.Item("@ExcluirUsuario").Value = ExcluirUsuario
             Comando.Parameters.Item("@EditarComunicacao").Value = EditarComunicacao
             Comando.Parameters.Item("@AjusteRelogio").Value = AjusteRelogio
             Comando.Parameters.Item("@EntrarModoConfig").Value = EntrarModoConfig
@@ -599,7 +599,7 @@ Public Class Usuario
             Me.EditarProjetoPadrao = CInt(Linha.Item("EditarProjetoPadrao"))
             Me.NovoUsuario = CInt(Linha.Item("NovoUsuario"))
             Me.EditarUsuario = CInt(Linha.Item("EditarUsuario"))
-            Me.ExcluirUsuario1 = CInt(Linha.Item("ExcluirUsuario"))
+            Me.ExcluirUsuario = CInt(Linha.Item("ExcluirUsuario"))
             Me.EditarComunicacao = CInt(Linha.Item("EditarComunicacao"))
             Me.AjusteRelogio = CInt(Linha.Item("AjusteRelogio"))
             Me.EntrarModoConfig = CInt(Linha.Item("EntrarModoConfig"))
@@ -626,6 +626,33 @@ Public Class Usuario
 
             fcObterUsuario = False
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Returns every row of Usuarios, ordered by login, under the table name Usuario. The dataset
+    ''' is returned even after an error, empty.
+    ''' </summary>
+    Public Shared Function fcObterUsuarios() As System.Data.DataSet
+        Dim Resultados As New System.Data.DataSet
+        Try
+            Dim Conexao As New System.Data.OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=<DB_PASSWORD>;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
+            Dim Comando As New System.Data.OleDb.OleDbCommand
+            Dim Adaptador As New System.Data.OleDb.OleDbDataAdapter
+
+            Comando.Connection = Conexao
+            Comando.CommandType = CommandType.Text
+            Comando.CommandText = "select * from Usuarios order by Login"
+
+            Adaptador.SelectCommand = Comando
+            Adaptador.Fill(Resultados, "Usuario")
+        Catch ex As Exception
+            MsgBox(vetTextosIdioma(32) & " " & ex.Message, MsgBoxStyle.Critical, strNomeSoftware)
+
+            Dim sw As New System.IO.StreamWriter(g_DataFilesFolder & "\error.log", True, New System.Text.UnicodeEncoding)
+            sw.WriteLine(Now() & "  -  " & vetTextosIdioma(32) & " " & ex.ToString)
+            sw.Close()
+        End Try
+        Return Resultados
     End Function
 
     Public Shared Function fcGetControleSenha() As Boolean

@@ -46,7 +46,7 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region " Carregamento do Login"
-	Private Sub tmrCarregaLogin_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub tmrCarregaLogin_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCarregaLogin.Tick
 		Try
 			Dim frmLogin As frmLogin
 			Dim frmTipoConexao As frmTipoConexao
@@ -80,37 +80,7 @@ Partial Public Class frmPrincipal
 			Else
 				[Global].frmPrincipalEX.stBrPrincipal.Panels.Item(1).Text = [Global].vetTextosIdioma(19) & ": " & [Global].UsuarioAtual.NomeUsuario & " - " & [Global].vetTextosIdioma(99)
 			End If
-			' The admin tools menu is enabled if any one of the three user-management rights is 1.
-			' Any other value counts as no right.
-			If ([Global].UsuarioAtual.NovoUsuario = 1) Or ([Global].UsuarioAtual.EditarUsuario = 1) Or ([Global].UsuarioAtual.ExcluirUsuario1 = 1) Then
-				[Global].frmPrincipalEX.mnuItFerramentasAdmin.Enabled = True
-			Else
-				[Global].frmPrincipalEX.mnuItFerramentasAdmin.Enabled = False
-			End If
-			If [Global].UsuarioAtual.NovoProjeto = 1 Then
-				[Global].frmPrincipalEX.mnuItNovo.Enabled = True
-				' Toolbar button 0 mirrors the new-project menu item, and the two must be enabled
-				' or disabled together.
-				[Global].frmPrincipalEX.TBrBotoes.Buttons.Item(0).Enabled = True
-			Else
-				[Global].frmPrincipalEX.mnuItNovo.Enabled = False
-				[Global].frmPrincipalEX.TBrBotoes.Buttons.Item(0).Enabled = False
-			End If
-			If [Global].UsuarioAtual.EnviarDados = 1 Then
-				[Global].frmPrincipalEX.mnuItEnviarDados.Enabled = True
-			Else
-				[Global].frmPrincipalEX.mnuItEnviarDados.Enabled = False
-			End If
-			If [Global].UsuarioAtual.ObterDados = 1 Then
-				[Global].frmPrincipalEX.MnuItObterDados.Enabled = True
-			Else
-				[Global].frmPrincipalEX.MnuItObterDados.Enabled = False
-			End If
-			If [Global].UsuarioAtual.EditarComunicacao = 1 Then
-				[Global].frmPrincipalEX.mnuItCom.Enabled = True
-			Else
-				[Global].frmPrincipalEX.mnuItCom.Enabled = False
-			End If
+			fcAplicarDireitosUsuario()
 
 			'###################
 			'# verificar portas
@@ -191,16 +161,39 @@ Partial Public Class frmPrincipal
 			Else
 				' With no default project configured, no project window is opened.
 				If ([Global].xml.obterConfig("Projeto Default") <> "") Then
+					fcCarregarProjeto([Global].xml.obterConfig("Projeto Default"))
+				End If
+			End If
+		Catch err As Exception
+			' Any failure above ends the whole start-up sequence. Menu rights already set stay as
+			' they are, and the port check, connection dialog or project load that had not run yet
+			' is skipped.
+			MsgBox(err.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, [Global].strNomeSoftware)
+			Dim objStreamWriter As System.IO.StreamWriter
+			objStreamWriter = New System.IO.StreamWriter([Global].g_DataFilesFolder & "\error.log", True, New System.Text.UnicodeEncoding)
+			objStreamWriter.WriteLine(Now & "  -  " & err.ToString)
+			objStreamWriter.Close()
+		End Try
+	End Sub
 
+	''' <summary>
+	''' Loads the named project with its annunciators and points into both sets, then shows it in a
+	''' new project window. Used for the default project at start and for a project opened or
+	''' created from the Project menu.
+	''' </summary>
+	Public Sub fcCarregarProjeto(ByVal strNomeProjeto As String)
+		Try
 					Dim dsPontos As dsPonto
 					Dim dsAnunciadores As dsAnunciador
 					Dim frmProjeto As frmProjeto
 					Dim intCont As Integer
+					Dim intCont1 As Integer
 
 					dsPontos = New dsPonto()
 
-
-					[Global].ProjetoAtual.NomeProjeto = [Global].xml.obterConfig("Projeto Default")
+					' The first panel is shown unless the default one is found below.
+					[Global].intAnunciadorAtual = 0
+					[Global].ProjetoAtual.NomeProjeto = strNomeProjeto
 
 					[Global].ProjetoAtual.fcObterProjeto()
 					' The panel count must be read by fcObterProjeto before these ReDims. With
@@ -229,10 +222,9 @@ Partial Public Class frmPrincipal
 						' both copies.
 						[Global].vetAnunciadores(intCont).IDAnunciador = dsAnunciadores.Anunciador(intCont).IDAnunciador
 						[Global].vetAnunciadoresAberto(intCont).IDAnunciador = dsAnunciadores.Anunciador(intCont).IDAnunciador
-						' CDbl throws if "IDAnunciador Default" is empty or not numeric, which
-						' skips all remaining loading. If no panel matches, intAnunciadorAtual
-						' keeps the value it had before.
-						If [Global].vetAnunciadoresAberto(intCont).IDAnunciador = CDbl([Global].xml.obterConfig("IDAnunciador Default")) Then
+						' An empty "IDAnunciador Default" gives 0 and matches no panel. If no panel
+						' matches, the first panel stays the current one.
+						If [Global].vetAnunciadoresAberto(intCont).IDAnunciador = Val([Global].xml.obterConfig("IDAnunciador Default")) Then
 							[Global].intAnunciadorAtual = intCont
 						End If
 
@@ -319,14 +311,8 @@ Partial Public Class frmPrincipal
 					frmProjeto = New frmProjeto()
 					frmProjeto.MdiParent = Me
 					frmProjeto.Show()
-				End If
-			End If
-
 
 		Catch err As Exception
-			' Any failure above ends the whole start-up sequence. Menu rights already set stay as
-			' they are, and the port check, connection dialog or project load that had not run yet
-			' is skipped.
 			MsgBox(err.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, [Global].strNomeSoftware)
 			Dim objStreamWriter As System.IO.StreamWriter
 			' The log is appended to rather than replaced, and always written as UTF-16. Writing

@@ -556,8 +556,12 @@ Partial Public Class frmPrincipal
                     Next
 
                     ' The saved array takes this annunciator only after it and all its points were
-                    ' written. A failure earlier leaves the previous entry in vetAnunciadores.
-                    vetAnunciadores(qtdeGESALocal) = vetAnunciadoresAberto(qtdeGESALocal)
+                    ' written, read back as a copy of its own so that the next save still sees a
+                    ' change of QtdePontos. A failure earlier leaves the previous entry in vetAnunciadores.
+                    vetAnunciadores(qtdeGESALocal) = New Anunciador
+                    vetAnunciadores(qtdeGESALocal).NomeProjeto = ProjetoAtual.NomeProjeto
+                    vetAnunciadores(qtdeGESALocal).IDAnunciador = vetAnunciadoresAberto(qtdeGESALocal).IDAnunciador
+                    vetAnunciadores(qtdeGESALocal).fcObterAnunciador()
                 Next
 
                 ' The normal end uses the same shutdown as the failure exits: stop the wait

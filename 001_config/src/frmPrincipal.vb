@@ -276,7 +276,7 @@ Partial Public Class frmPrincipal
 
 #Region "Load"
 
-    Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '-------------------------------------------------------------------------------------------------
         ' FUNCAO: Carrega as configurações iniciais do programa
         '-------------------------------------------------------------------------------------------------
@@ -313,10 +313,10 @@ Partial Public Class frmPrincipal
 
             ' This runs after xml is created, as in the language change handler, which saves the
             ' setting before calling it.
-            fcCapturaIdioma()
+            objIdioma.fcCapturaIdioma()
 
             '1-Capture as línguas disponíveis no sistema
-            fcListaIdiomas()
+            objIdioma.fcListaIdiomas()
 
             fcInicializarMenuItem()
             fcCarregarMenusIdioma()
@@ -361,7 +361,7 @@ Partial Public Class frmPrincipal
     ''' End stops the whole process. The tray icon is hidden first so it does not stay in the
     ''' notification area.
     ''' </summary>
-    Private Sub frmPrincipal_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmPrincipal_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' DEIXA EXISTÊNCIA INVISÍVEL DOS COMPONENTES SYSTRAY
         ntfIcSysTray.Visible = False
         End
@@ -371,7 +371,7 @@ Partial Public Class frmPrincipal
 
 #Region "Resize"
 
-    Private Sub frmPrincipal_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmPrincipal_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' This keeps both pictures at a fixed distance from the right edge. At a width of 1018 the
         ' gradient goes to X 670 and the logo to X 746.
         pctBxDegrade.Location = New Point(Me.Size.Width - 348, pctBxDegrade.Location.Y)
@@ -424,7 +424,7 @@ Partial Public Class frmPrincipal
         xml.alterarConfig("Linguagem", idiom.Text)
 
         ' This runs after the setting is saved, so it picks up the new language.
-        fcCapturaIdioma() 'Traz as variáveis de idioma
+        objIdioma.fcCapturaIdioma() 'Traz as variáveis de idioma
 
         ' The old items are removed before they are rebuilt, because Load builds them only once.
         fcEliminarMenuItem()
@@ -451,6 +451,10 @@ Partial Public Class frmPrincipal
             stBrPrincipal.Panels(2).Text = vetTextosIdioma(0) & ": " & ProjetoAtual.NomeProjeto
         End If
 
+        ' The rebuilt menus start from their designer state, so the rights and the project state
+        ' are applied again, as at login.
+        fcReaplicarEstado()
+
     End Sub
 
 #End Region
@@ -460,18 +464,24 @@ Partial Public Class frmPrincipal
     Private Sub Aguardando()
         Dim objAguarde As New frmAguarde
         ' The caller is blocked until the wait form closes.
-        objAguarde.ShowDialog()
+        ' The save ends this thread with Abort; Mono's modal loop then leaves the wait form open
+        ' and the main window disabled, so both are put right here.
+        Try
+            objAguarde.ShowDialog()
+        Catch ex As ThreadAbortException
+            objAguarde.Close()
+            frmPrincipalEX.Enabled = True
+        End Try
     End Sub
 
 #End Region
 
 #Region "Minimizar e Maximizar através do Apparea de Notificação"
 
-    Private Sub ntfIcSysTray_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ntfIcSysTray_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ntfIcSysTray.DoubleClick
         Try
-            ' Only Normal counts as shown. A maximized window, which is the state Load leaves,
-            ' goes to the else branch and is set to Normal instead of being minimized.
-            If WindowState = FormWindowState.Normal Then
+            ' Normal and maximized (the state Load leaves) count as shown, as for the tray menu.
+            If WindowState <> FormWindowState.Minimized Then
 
                 WindowState = FormWindowState.Minimized
                 mnuItSTOcultar.Enabled = False

@@ -14,7 +14,7 @@ Partial Public Class frmProjeto
 #End Region
 
 #Region " Subrotinas "
-    Private Sub btAplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btAplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAplicar.Click
 
         Try
 

@@ -228,7 +228,7 @@ Partial Public Class frmProjeto
     ''' Simultaneous silencing can only be chosen while automatic silencing is on. Its Checked value
     ''' is left as is when it gets disabled.
     ''' </summary>
-    Private Sub chkBxSLAutomatica_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBxSLAutomatica_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBxSLAutomatica.CheckedChanged
 
         If chkBxSLAutomatica.Checked = True Then
             chkBxSLSimultanea.Enabled = True
@@ -243,21 +243,20 @@ Partial Public Class frmProjeto
     ''' box to the opposite state. CheckBox raises CheckedChanged only on a real change, so the pair
     ''' settles after one round instead of looping.
     ''' </summary>
-    Private Sub chkBxTesteLuminoso_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBxTesteLuminoso_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBxTesteLuminoso.CheckedChanged
 
         If chkBxTesteLuminoso.Checked = True Then
             chkBxTesteFuncional.Checked = False
             chkBxTesteLuminosoSonoro.Enabled = True
         Else
             ' Unchecking the light test turns the functional test on. Disabling
-            ' chkBxTesteLuminosoSonoro is left to the TesteFuncional handler, when that handler is
-            ' attached.
+            ' chkBxTesteLuminosoSonoro is left to the TesteFuncional handler.
             chkBxTesteFuncional.Checked = True
         End If
 
     End Sub
 
-    Private Sub chkBxTesteFuncional_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBxTesteFuncional_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBxTesteFuncional.CheckedChanged
 
         If chkBxTesteFuncional.Checked = True Then
             chkBxTesteLuminoso.Checked = False
@@ -272,7 +271,7 @@ Partial Public Class frmProjeto
     ''' Remote sleep governs the light and sound sleep options. While it is on, at least one of
     ''' those two must stay checked.
     ''' </summary>
-    Private Sub chkBxSleepRemoto_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBxSleepRemoto_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBxSleepRemoto.CheckedChanged
 
         If chkBxSleepRemoto.Checked = True Then
             chkBxSleepLuminoso.Enabled = True
@@ -295,7 +294,7 @@ Partial Public Class frmProjeto
     ''' Refuses to leave both sleep modes off while remote sleep is on. Re-checking raises this
     ''' handler again, but then Checked is True and nothing more happens.
     ''' </summary>
-    Private Sub chkBxSleepSonoro_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBxSleepSonoro_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBxSleepSonoro.CheckedChanged
 
         If chkBxSleepSonoro.Checked = False And chkBxSleepRemoto.Checked = True Then
             If chkBxSleepLuminoso.Checked = False Then
@@ -308,7 +307,7 @@ Partial Public Class frmProjeto
     ''' <summary>
     ''' Mirror of the sound rule. Light may be cleared only while sound is still checked.
     ''' </summary>
-    Private Sub chkBxSleepLuminoso_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBxSleepLuminoso_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBxSleepLuminoso.CheckedChanged
 
         If chkBxSleepLuminoso.Checked = False And chkBxSleepRemoto.Checked = True Then
             If chkBxSleepSonoro.Checked = False Then
@@ -322,7 +321,7 @@ Partial Public Class frmProjeto
     ''' RTC synchronisation is offered only when the RTC is on and chkBxMestreSincLeds is not
     ''' checked. Checking chkBxMestreSincLeds later does not disable it from here.
     ''' </summary>
-    Private Sub chkBxRTC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBxRTC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBxRTC.CheckedChanged
 
         If chkBxRTC.Checked = True Then
             If chkBxMestreSincLeds.Checked = False Then

@@ -18,10 +18,7 @@ Partial Public Class frmProjeto
         End If
     End Sub
 
-    ''' <summary>
-    ''' There is no Handles clause here, so this runs only if it is attached with AddHandler.
-    ''' </summary>
-    Private Sub chkBxRTCSinc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkBxRTCSinc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBxRTCSinc.CheckedChanged
         ' RTC synchronisation and LED sync master exclude each other. IRIG-B is offered only while
         ' RTC synchronisation is on.
         If chkBxRTCSinc.Checked Then

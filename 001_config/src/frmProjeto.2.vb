@@ -4,7 +4,7 @@ Partial Public Class frmProjeto
     Inherits System.Windows.Forms.Form
 
 #Region "Load Form"
-    Private Sub frmProjeto_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmProjeto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim inSaida As Integer
             Dim intAnunciador As Integer
@@ -52,6 +52,8 @@ Partial Public Class frmProjeto
             Me.fcCarregarDados()
 
             Me.fcObterPontos()
+            ' The grid raises no CurrentCellChanged for the row it starts on, so the edit boxes are filled here.
+            Me.dgPontos_CurrentCellChanged(dgPontos, e)
 
             Me.fcAtualizarDadosProjeto()
 
@@ -156,6 +158,10 @@ Partial Public Class frmProjeto
                 tbPgPonto.Enabled = False
             End If
 
+            'Caso usuário não tenha permissão para EDITAR a formação
+            cmbBxFormacao.Enabled = (UsuarioAtual.EditarFormacao = 1)
+            btChangeFormation.Enabled = cmbBxFormacao.Enabled
+
             ' Any handler that checks carregadoForm sees True only for the two calls below. The
             ' handler calls above all run before this assignment.
             Me.carregadoForm = True
@@ -181,7 +187,7 @@ Partial Public Class frmProjeto
 #End Region
 
 #Region "Closing Form"
-    Private Sub frmProjeto_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmProjeto_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim MsgRetorno As MsgBoxResult
         Dim intConta As Integer
         Dim inSaida As Integer

@@ -156,7 +156,7 @@ Partial Public Class frmProjeto
                 cmbBxAnunciadores.Items.Add(vetAnunciadoresAberto(intLoop).NomeAnunciador)
             Next
             cmbBxAnunciadores.Text = vetAnunciadoresAberto(intAnunciadorAtual).NomeAnunciador
-            Me.lblRespFormacao.Text = vetAnunciadoresAberto(intAnunciadorAtual).Formacao
+            Me.lblRespFormacao.Text = GetFriendlyFormation(vetAnunciadoresAberto(intAnunciadorAtual).Modelo, vetAnunciadoresAberto(intAnunciadorAtual).Formacao)
             Me.lblRespQtdePontos.Text = vetAnunciadoresAberto(intAnunciadorAtual).QtdePontos
             ' The label is prefixed with entry 88 of the language text table, so the grid title
             ' follows the chosen language.

@@ -84,7 +84,7 @@ Partial Public Class frmProjeto
                 Call fcGeraFormacoesDisponiveis(vetAnunciadoresAberto(intAnunciadorAtual).Modelo, vetAnunciadoresAberto(intAnunciadorAtual).FormacaoH)
                 ' This must follow the list regeneration, so the stored formation is matched
                 ' against the list built for this model and FormacaoH.
-                cmbBxFormacao.Text = vetAnunciadoresAberto(intAnunciadorAtual).Formacao
+                cmbBxFormacao.Text = GetFriendlyFormation(vetAnunciadoresAberto(intAnunciadorAtual).Modelo, vetAnunciadoresAberto(intAnunciadorAtual).Formacao)
                 If blnEstado Then
                     cmbBxFormacao.Enabled = False
                 End If

@@ -123,7 +123,7 @@ Partial Public Class frmProjeto
     Friend WithEvents DGTBC_NumPonto As System.Windows.Forms.DataGridTextBoxColumn
     Friend WithEvents DGTBC_Tag As System.Windows.Forms.DataGridTextBoxColumn
     Friend WithEvents DGTBC_Cor As System.Windows.Forms.DataGridTextBoxColumn
-    Friend WithEvents DsPonto1 As config.dsPonto
+    Friend WithEvents DsPonto1 As dsPonto
     Friend WithEvents pctBxTelaAnunciador As System.Windows.Forms.PictureBox
     Friend WithEvents tbCtrlConfiguracao As System.Windows.Forms.TabControl
     Friend WithEvents tbPgGeral As System.Windows.Forms.TabPage
