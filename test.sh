@@ -9,7 +9,7 @@ dotnet build ME3011.sln -v q -nologo || { echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 passed=0; failed=0; rc=0
 for dll in $(find . -path '*test*/bin/Debug/net48/*.Tests.dll' | sort); do
-  out=$(HOME="$XDG_DATA_HOME" xvfb-run -a mono "$runner" "$dll" -noshadow 2>&1); r=$?
+  out=$(HOME="$XDG_DATA_HOME" timeout 1200 xvfb-run -a mono "$runner" "$dll" -noshadow 2>&1); r=$?
   echo "$out"
   tot=$(echo "$out" | grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
   if [ -z "$tot" ]; then failed=$((failed+1)); rc=1; continue; fi
