@@ -38,11 +38,12 @@ Public Class frmEscolhaSalvar
 
         Controls.AddRange(New Control() {rdBtSobrescrever, rdBtRenomear, txtBxNomeProjeto, btOK, btCancelar})
 
-        ' Only a panel opened from a saved project has one to overwrite.
-        rdBtSobrescrever.Enabled = ProjetoAtual.NomeProjeto <> ""
+        ' Only a panel opened from a saved project has one to overwrite. The open panel keeps the
+        ' project's name also while the project window closes (fcFecharProjeto clears ProjetoAtual).
+        rdBtSobrescrever.Enabled = vetAnunciadoresAberto(intAnunciadorAtual).NomeProjeto <> ""
         rdBtSobrescrever.Checked = rdBtSobrescrever.Enabled
         rdBtRenomear.Checked = Not rdBtSobrescrever.Enabled
-        txtBxNomeProjeto.Text = ProjetoAtual.NomeProjeto
+        txtBxNomeProjeto.Text = vetAnunciadoresAberto(intAnunciadorAtual).NomeProjeto
     End Sub
 
     Private Sub rdBtRenomear_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdBtRenomear.CheckedChanged

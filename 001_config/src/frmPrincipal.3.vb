@@ -559,7 +559,7 @@ Partial Public Class frmPrincipal
                     ' written, read back as a copy of its own so that the next save still sees a
                     ' change of QtdePontos. A failure earlier leaves the previous entry in vetAnunciadores.
                     vetAnunciadores(qtdeGESALocal) = New Anunciador
-                    vetAnunciadores(qtdeGESALocal).NomeProjeto = ProjetoAtual.NomeProjeto
+                    vetAnunciadores(qtdeGESALocal).NomeProjeto = vetAnunciadoresAberto(qtdeGESALocal).NomeProjeto
                     vetAnunciadores(qtdeGESALocal).IDAnunciador = vetAnunciadoresAberto(qtdeGESALocal).IDAnunciador
                     vetAnunciadores(qtdeGESALocal).fcObterAnunciador()
                 Next

@@ -30,6 +30,7 @@ Public Class ProjetoTests
         Directory.CreateDirectory([Global].g_DataFilesFolder)
         For Each stArq As String In {"DBHMBMEC.mdb", "str.selbevio", "Deutsch.txt", "English.txt", "Español.txt", "Português.txt", "ListId.txt"}
             File.Copy(Path.Combine(stBin, stArq), Path.Combine([Global].g_DataFilesFolder, stArq))
+            File.SetLastWriteTime(Path.Combine([Global].g_DataFilesFolder, stArq), Now) ' newer than the install folder, as after a real first run
         Next
         Call New Config().alterarConfig("Linguagem", "English")
         [Global].UsuarioAtual = Nothing
@@ -213,6 +214,16 @@ Public Class ProjetoTests
         AbrirProjeto("Usina", Clicar("btAbrir"))
         Assert.True([Global].frmProjetoCarregado)
         Assert.Equal("BOMBA 3", [Global].PontosAberto(0, 3).Tag)
+
+        ' Closing with Yes saves after the project is closed, with no message but the question.
+        [Global].PontosAberto(0, 3).Tag = "BOMBA 5"
+        resp.Textos.Clear()
+        resp.Botao = "Yes"
+        BotaoBarra("TBBtFechar")
+        EsperarSalvar()
+        Assert.False([Global].frmProjetoCarregado)
+        Assert.Equal(New String() {[Global].vetTextosIdioma(183)}, resp.Textos.ToArray())
+        Assert.Equal("BOMBA 5", TagGravada("Usina", intId, 3))
     End Sub
 
     <Fact>
@@ -271,6 +282,25 @@ Public Class ProjetoTests
         Assert.Equal("B", TagGravada("Usina 2", [Global].vetAnunciadoresAberto(0).IDAnunciador, 1))
         Assert.True([Global].isOnline)
         Assert.Empty(resp.Textos)
+
+        ' Closing with Yes offers to write over the open project, under its name.
+        Dim intId2 As Integer = [Global].vetAnunciadoresAberto(0).IDAnunciador
+        Dim boolSobrescrever As Boolean
+        Dim stNome As String = Nothing
+        [Global].PontosAberto(0, 1).Tag = "C"
+        resp.Respostas(GetType(frmEscolhaSalvar)) = Sub(f)
+                                                       Dim rd As RadioButton = CType(Campo(f, "rdBtSobrescrever"), RadioButton)
+                                                       boolSobrescrever = rd.Enabled And rd.Checked
+                                                       stNome = CType(Campo(f, "txtBxNomeProjeto"), TextBox).Text
+                                                       If boolSobrescrever Then CType(Campo(f, "btOK"), Button).PerformClick() Else f.Close()
+                                                   End Sub
+        resp.Botao = "Yes"
+        BotaoBarra("TBBtFechar")
+        EsperarSalvar()
+        Assert.True(boolSobrescrever)
+        Assert.Equal("Usina 2", stNome)
+        Assert.Equal("C", TagGravada("Usina 2", intId2, 1))
+        Assert.Equal(New String() {[Global].vetTextosIdioma(183)}, resp.Textos.ToArray())
     End Sub
 
     <Fact>
