@@ -59,48 +59,7 @@ Partial Public Class frmProjeto
 
             Me.fcValidaForm()
 
-            If (vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011e") Then
-                ' Handlers are called directly because CheckedChanged only fires when Checked
-                ' actually changes. If the loaded data leaves a box at its designer value, its
-                ' dependent controls would otherwise keep their designer state. The ME3011e model
-                ' skips this group.
-                Me.chkBxSleepRemoto_CheckedChanged(chkBxSleepRemoto, e)
-                Me.chkBxRCX6Q_CheckedChanged(chkBxRCX6Q, e)
-                Me.chkBxRTC_CheckedChanged(chkBxRTC, e)
-                Me.chkBxModbus_CheckedChanged(chkBxModbus, e)
-                Me.chkBxRTCSinc_CheckedChanged(chkBxRTCSinc, e)
-
-                If (vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c+" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d+" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr") Then
-                    ' Set after fcCarregarDados, so for these four models the point filter is 4
-                    ' whatever the loaded data held. The integer is converted to the text "4".
-                    txtBxPtFiltro.Text = 4
-                End If
-
-                If (vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr") Then
-                    ' The E1Q to E9Q handlers run only for the ME3011cr and ME3011dr models.
-                    Me.chkBxE1Q_CheckedChanged(chkBxE1Q, e)
-                    Me.chkBxE2Q_CheckedChanged(chkBxE2Q, e)
-                    Me.chkBxE3Q_CheckedChanged(chkBxE3Q, e)
-                    Me.chkBxE4Q_CheckedChanged(chkBxE4Q, e)
-                    Me.chkBxE5Q_CheckedChanged(chkBxE5Q, e)
-                    Me.chkBxE6Q_CheckedChanged(chkBxE6Q, e)
-                    Me.chkBxE7Q_CheckedChanged(chkBxE7Q, e)
-                    Me.chkBxE8Q_CheckedChanged(chkBxE8Q, e)
-                    Me.chkBxE9Q_CheckedChanged(chkBxE9Q, e)
-                End If
-            End If
-
-            Me.chkBxSLAutomatica_CheckedChanged(chkBxSLAutomatica, e)
-            Me.chkBxTesteLuminoso_CheckedChanged(chkBxTesteLuminoso, e)
-            Me.chkBxTesteFuncional_CheckedChanged(chkBxTesteFuncional, e)
-
-            Me.chkBxRCX4Q_CheckedChanged(chkBxRCX4Q, e)
-            Me.chkBxRCX5Q_CheckedChanged(chkBxRCX5Q, e)
-
-            Me.chkBxMestreSincLeds_CheckedChanged(chkBxMestreSincLeds, e)
-            Me.chkBxLedFalha_CheckedChanged(chkBxLedFalha, e)
-
-            Me.fcExibirModoOperacional()
+            Me.fcAtualizarCaixasDependentes(e)
 
             ' Set after loading, so every load starts with the physical input box checked and the
             ' point siren at index 1, vetTextosIdioma(173), whatever the project data held.
@@ -183,6 +142,55 @@ Partial Public Class frmProjeto
             log.WriteLine(Now() & "  -  " & ex.ToString())
             log.Close()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Brings the boxes that depend on another box in line with it, and shows the points: Load and
+    ''' the panel switch (cmbBxAnunciadores) run it right after fcValidaForm.
+    ''' </summary>
+    Private Sub fcAtualizarCaixasDependentes(ByVal e As System.EventArgs)
+        If (vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011e") Then
+            ' Handlers are called directly because CheckedChanged only fires when Checked
+            ' actually changes. If the loaded data leaves a box at its designer value, its
+            ' dependent controls would otherwise keep their designer state. The ME3011e model
+            ' skips this group.
+            Me.chkBxSleepRemoto_CheckedChanged(chkBxSleepRemoto, e)
+            Me.chkBxRCX6Q_CheckedChanged(chkBxRCX6Q, e)
+            Me.chkBxRTC_CheckedChanged(chkBxRTC, e)
+            Me.chkBxModbus_CheckedChanged(chkBxModbus, e)
+            Me.chkBxRTCSinc_CheckedChanged(chkBxRTCSinc, e)
+
+            If (vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c+" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d+" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr") Then
+                ' Set after fcCarregarDados, so for these four models the point filter is 4
+                ' whatever the loaded data held. The integer is converted to the text "4".
+                txtBxPtFiltro.Text = 4
+            End If
+
+            If (vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr") Then
+                ' The E1Q to E9Q handlers run only for the ME3011cr and ME3011dr models.
+                Me.chkBxE1Q_CheckedChanged(chkBxE1Q, e)
+                Me.chkBxE2Q_CheckedChanged(chkBxE2Q, e)
+                Me.chkBxE3Q_CheckedChanged(chkBxE3Q, e)
+                Me.chkBxE4Q_CheckedChanged(chkBxE4Q, e)
+                Me.chkBxE5Q_CheckedChanged(chkBxE5Q, e)
+                Me.chkBxE6Q_CheckedChanged(chkBxE6Q, e)
+                Me.chkBxE7Q_CheckedChanged(chkBxE7Q, e)
+                Me.chkBxE8Q_CheckedChanged(chkBxE8Q, e)
+                Me.chkBxE9Q_CheckedChanged(chkBxE9Q, e)
+            End If
+        End If
+
+        Me.chkBxSLAutomatica_CheckedChanged(chkBxSLAutomatica, e)
+        Me.chkBxTesteLuminoso_CheckedChanged(chkBxTesteLuminoso, e)
+        Me.chkBxTesteFuncional_CheckedChanged(chkBxTesteFuncional, e)
+
+        Me.chkBxRCX4Q_CheckedChanged(chkBxRCX4Q, e)
+        Me.chkBxRCX5Q_CheckedChanged(chkBxRCX5Q, e)
+
+        Me.chkBxMestreSincLeds_CheckedChanged(chkBxMestreSincLeds, e)
+        Me.chkBxLedFalha_CheckedChanged(chkBxLedFalha, e)
+
+        Me.fcExibirModoOperacional()
     End Sub
 #End Region
 

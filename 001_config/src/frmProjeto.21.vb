@@ -61,33 +61,12 @@ Partial Public Class frmProjeto
     End Sub
 
     ''' <summary>
-    ''' Shows the tag (showTag) or the description on every point label, cut to the model's label
-    ''' as fcExibirModoOperacional does.
+    ''' Shows the tag (showTag) or the description on every point label. Its callers have just
+    ''' saved the choice as "ShowTag", which fcExibirTags reads.
     ''' </summary>
     Private Sub fcSetText(ByVal showTag As Boolean)
-        Dim intPonto, intTag, intDescricao As Integer
-
         Try
-            Select Case vetAnunciadoresAberto(intAnunciadorAtual).Modelo
-                Case "ME3011c", "ME3011c+", "ME3011cr"
-                    intTag = QTDECARACTERLINHA_C
-                    intDescricao = 26
-                Case "ME3011d", "ME3011d+", "ME3011dr"
-                    intTag = QTDECARACTERLINHA_D
-                    intDescricao = 60
-                Case Else
-                    intTag = 10
-                    intDescricao = 30
-            End Select
-
-            For intPonto = 1 To vetAnunciadoresAberto(intAnunciadorAtual).QtdePontos
-                If showTag Then
-                    vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, intTag)
-                Else
-                    vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Descricao, 1, intDescricao)
-                End If
-            Next
-            Me.Refresh()
+            fcExibirTags()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, strNomeSoftware)
             Dim LogFile As New StreamWriter(g_DataFilesFolder & "\error.log", True, New UnicodeEncoding())
@@ -219,7 +198,7 @@ Partial Public Class frmProjeto
             dgPontos_CurrentCellChanged(dgPontos, e)
             fcAtualizarDadosProjeto()
             fcValidaForm()
-            fcExibirModoOperacional()
+            fcAtualizarCaixasDependentes(e)
 
             carregadoForm = True
             If vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011e" Then
