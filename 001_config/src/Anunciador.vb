@@ -1703,6 +1703,8 @@ Public Class Anunciador
             objSW.WriteLine(Now & "  -  " & vetTextosIdioma(55) & " " & exErro.ToString)
             objSW.Close()
             fcAtualizarAnunciador = False
+        Finally
+            cnxAnunciador.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -2087,6 +2089,8 @@ Public Class Anunciador
             objSW.WriteLine(Now & "  -  " & vetTextosIdioma(31) & " " & exErro.ToString)
             objSW.Close()
             fcInserirAnunciador = False
+        Finally
+            cnxAnunciador.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -2121,6 +2125,8 @@ Public Class Anunciador
             objSW.WriteLine(Now & "  -  " & vetTextosIdioma(54) & " " & exErro.ToString)
             objSW.Close()
             Return False
+        Finally
+            cnxAnunciador.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -2403,6 +2409,8 @@ Public Class Anunciador
             objSW.WriteLine(Now & "  -  " & vetTextosIdioma(32) & " " & exErro.ToString)
             objSW.Close()
             fcObterAnunciador = False
+        Finally
+            cnxAnunciador.Dispose()
         End Try
     End Function
 
@@ -2492,6 +2500,8 @@ Public Class Anunciador
                 ' entries show only the time and the exception.
                 objSW.WriteLine(Now & "  -  " & exErro.ToString)
                 objSW.Close()
+            Finally
+                cnxPonto.Dispose()
             End Try
         End With
         ' Returned whether or not the Try succeeded, so callers receive no error flag.
@@ -2539,6 +2549,8 @@ Public Class Anunciador
             objSW.WriteLine(Now & "  -  " & vetTextosIdioma(32) & " " & exErro.ToString)
             objSW.Close()
             Return False
+        Finally
+            cnxAnunciador.Dispose()
         End Try
     End Function
 End Class

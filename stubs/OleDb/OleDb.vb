@@ -16,6 +16,7 @@ Namespace Global.System.Data.OleDb
     ''' password mean nothing to SQLite. Backslashes of the path become slashes.
     ''' </summary>
     Public Class OleDbConnection
+        Implements IDisposable
         Friend Conexao As SqliteConnection
 
         Public Sub New(ByVal connectionString As String)
@@ -37,6 +38,10 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             Conexao.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Conexao.Dispose()
         End Sub
 
         Public Function CreateCommand() As OleDbCommand
