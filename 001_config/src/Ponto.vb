@@ -413,9 +413,11 @@ Public Class Ponto
             cmdInsertPonto.Parameters("@Descricao").Value = Me.Descricao
             cmdInsertPonto.Parameters("@Cor").Value = Me.Cor
 
-            conOleDb.Open()
-            cmdInsertPonto.ExecuteNonQuery()
-            conOleDb.Close()
+            Using conOleDb
+                conOleDb.Open()
+                cmdInsertPonto.ExecuteNonQuery()
+                conOleDb.Close()
+            End Using
             Return True
             '****************************************************************************************
         Catch ex As Exception
@@ -462,9 +464,11 @@ Public Class Ponto
             cmdExcluirPonto.Parameters("@IDAnunciador").Value = IDAnunciador
             cmdExcluirPonto.Parameters("@NumPonto").Value = NumPonto
 
-            conOleDb.Open()
-            cmdExcluirPonto.ExecuteNonQuery()
-            conOleDb.Close()
+            Using conOleDb
+                conOleDb.Open()
+                cmdExcluirPonto.ExecuteNonQuery()
+                conOleDb.Close()
+            End Using
 
             Return True
 
@@ -514,8 +518,11 @@ Public Class Ponto
             ' finds it closed, so the Close above does not stop the read.
             GrupoOleDb.SelectCommand = cmdComando
             conOleDb.Open()
-            cmdComando.ExecuteNonQuery()
-            conOleDb.Close()
+            Try
+                cmdComando.ExecuteNonQuery()
+            Finally
+                conOleDb.Close()
+            End Try
 
             '*************************************************************************************
             'Retorno dos dados do projeto
@@ -645,9 +652,11 @@ Public Class Ponto
             cmdInsertPonto.Parameters("@IDAnunciador").Value = IDAnunciador
             cmdInsertPonto.Parameters("@NumPonto").Value = NumPonto
 
-            conOleDb.Open()
-            cmdInsertPonto.ExecuteNonQuery()
-            conOleDb.Close()
+            Using conOleDb
+                conOleDb.Open()
+                cmdInsertPonto.ExecuteNonQuery()
+                conOleDb.Close()
+            End Using
 
             Return True
         Catch ex As Exception
