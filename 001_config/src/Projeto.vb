@@ -133,7 +133,7 @@ Public Class Projeto
 		[Global].frmPrincipalEX.mnuItIdioma.Enabled = False
 		[Global].frmPrincipalEX.TBBtNovo.Enabled = False
 		[Global].frmPrincipalEX.TBBtAbrir.Enabled = False
-		[Global].frmPrincipalEX.TBBtSalvar.Enabled = True
+		[Global].frmPrincipalEX.TBBtSalvar.Enabled = ([Global].UsuarioAtual.SalvarProjeto = 1)
 		[Global].frmPrincipalEX.TBBtFechar.Enabled = True
 		
 		If [Global].UsuarioAtual.EntrarModoConfig = 1 Then
@@ -226,8 +226,11 @@ Public Class Projeto
 			cmFormacao.Parameters("@QtdeAnunciadores").Value = QtdeAnunciadores
 			
 			cnFormacao.Open()
-			cmFormacao.ExecuteNonQuery()
-			cnFormacao.Close()
+			Try
+				cmFormacao.ExecuteNonQuery()
+			Finally
+				cnFormacao.Close()
+			End Try
 			
 			fcInserirProjeto = True
 			
@@ -269,8 +272,11 @@ Public Class Projeto
 			cnFormacao.Open()
 			' The affected row count is not checked, so deleting a name that does not exist still
 			' returns True.
-			cmFormacao.ExecuteNonQuery()
-			cnFormacao.Close()
+			Try
+				cmFormacao.ExecuteNonQuery()
+			Finally
+				cnFormacao.Close()
+			End Try
 			
 			fcExcluirProjeto = True
 			
@@ -315,8 +321,11 @@ Public Class Projeto
 			cn.Open()
 			' The affected row count is not checked, so this returns True even when no project has
 			' this name.
-			cm.ExecuteNonQuery()
-			cn.Close()
+			Try
+				cm.ExecuteNonQuery()
+			Finally
+				cn.Close()
+			End Try
 			
 			fcAtualizarProjeto = True
 			
@@ -358,9 +367,11 @@ Public Class Projeto
 			dataAdapter.SelectCommand = cmFormacao
 			
 			cnFormacao.Open()
-			cmFormacao.ExecuteNonQuery()
-			
-			cnFormacao.Close()
+			Try
+				cmFormacao.ExecuteNonQuery()
+			Finally
+				cnFormacao.Close()
+			End Try
 			
 			' Fill opens the closed connection itself and closes it again, so the Close above does
 			' not stop it.
@@ -434,6 +445,8 @@ Public Class Projeto
 			Writer.WriteLine(Now & "  -  " & vetTextosIdioma(32) & " " & excecao.ToString)
 			Writer.Close()
 			
+		Finally
+			cnFormacao.Close()
 		End Try
 		
 		' The dataset is returned even after an error, so callers get an empty or partly filled
