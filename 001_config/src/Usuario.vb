@@ -412,8 +412,11 @@ Public Class Usuario
             Comando.Parameters.Item("@EditarProtocolo").Value = EditarProtocolo
             Comando.Parameters.Item("@EditarConfigPontos").Value = EditarconfigPontos
             Conexao.Open()
-            Comando.ExecuteNonQuery()
-            Conexao.Close()
+            Try
+                Comando.ExecuteNonQuery()
+            Finally
+                Conexao.Close()
+            End Try
             Return True
         Catch ex As Exception
 
@@ -507,8 +510,11 @@ Public Class Usuario
             Comando.Parameters.Item("@EditarConfigPontos").Value = EditarconfigPontos
 
             Conexao.Open()
-            Comando.ExecuteNonQuery()
-            Conexao.Close()
+            Try
+                Comando.ExecuteNonQuery()
+            Finally
+                Conexao.Close()
+            End Try
             fcInserirUsuario = True
         Catch ex As Exception
             MsgBox(vetTextosIdioma(31) & " " & ex.Message, MsgBoxStyle.Critical, strNomeSoftware)
@@ -535,8 +541,11 @@ Public Class Usuario
             Comando.Parameters.Item("@Login").Value = LoginUsuario
 
             Conexao.Open()
-            Comando.ExecuteNonQuery()
-            Conexao.Close()
+            Try
+                Comando.ExecuteNonQuery()
+            Finally
+                Conexao.Close()
+            End Try
             fcExcluirUsuario = True
         Catch ex As Exception
             MsgBox(vetTextosIdioma(54) & " " & ex.Message, MsgBoxStyle.Critical, strNomeSoftware)
@@ -575,8 +584,11 @@ Public Class Usuario
             Comando.Parameters.Item("@senha").Value = SenhaUsuario
 
             Conexao.Open()
-            Comando.ExecuteNonQuery()
-            Conexao.Close()
+            Try
+                Comando.ExecuteNonQuery()
+            Finally
+                Conexao.Close()
+            End Try
 
             Adaptador.SelectCommand = Comando
             Adaptador.Fill(Resultados, "Usuario")
@@ -674,8 +686,11 @@ Public Class Usuario
             Comando.Parameters.Item("@Software").Value = "e.Tool ME3011 config"
 
             Conexao.Open()
-            l_boolRetorno = CBool(Comando.ExecuteScalar())
-            Conexao.Close()
+            Try
+                l_boolRetorno = CBool(Comando.ExecuteScalar())
+            Finally
+                Conexao.Close()
+            End Try
 
             Return l_boolRetorno
 
@@ -710,8 +725,11 @@ Public Class Usuario
             Comando.Parameters.Item("@Software").Value = "e.Tool ME3011 config"
 
             Conexao.Open()
-            Comando.ExecuteNonQuery()
-            Conexao.Close()
+            Try
+                Comando.ExecuteNonQuery()
+            Finally
+                Conexao.Close()
+            End Try
 
         Catch ex As Exception
 
