@@ -35,7 +35,7 @@ Public Class clsTratamentoIdioma
                     ' "Português.txt".
                     If System.IO.File.Exists(g_DataFilesFolder + "\" + strIdioma + ".txt") = True Then
 
-                        Dim sr1 As New System.IO.StreamReader(g_DataFilesFolder + "\" + strIdioma + ".txt", System.Text.Encoding.UTF7)
+                        Dim sr1 As New System.IO.StreamReader(g_DataFilesFolder + "\" + strIdioma + ".txt", System.Text.Encoding.UTF8)
 
                         Dim strtext As String
                         ' Starting at 0 makes line n of the file land in slot n of
@@ -130,6 +130,9 @@ Public Class clsTratamentoIdioma
                         If (strIdioma <> "Português") And (strIdioma <> "English") And (strIdioma <> "Español") And (strIdioma <> "Deutsch") Then
                             fcCriaPadrao(strIdioma)
                         End If
+                        If System.IO.File.Exists(g_DataFilesFolder + "\" + strIdioma + ".txt") = False Then
+                            Exit Do
+                        End If
                     End If
 
                 Else
@@ -163,7 +166,7 @@ Public Class clsTratamentoIdioma
     Public Sub fcListaIdiomas()
 
         ' The Do loop exists only so that Continue Do can go back and read the file just created.
-        ' The Exit Do at the bottom ends it after one read or after a caught exception.
+        ' An Exit Do ends it after one read, after a caught exception, or when the list cannot be created.
         Do
             Try
                 If System.IO.File.Exists(g_DataFilesFolder + "\ListId.txt") = True Then
@@ -181,12 +184,16 @@ Public Class clsTratamentoIdioma
                         vetIdiomasDisponiveis(intCont) = strtext
                         intCont = intCont + 1
                     Loop While Not strtext Is Nothing
+                    sr1.Close()
 
                 Else
 
                     ' Writes the default four-language list. Its own Catch reports any failure, so
                     ' nothing is thrown back here.
                     fcCriaListID()
+                    If System.IO.File.Exists(g_DataFilesFolder + "\ListId.txt") = False Then
+                        Exit Do
+                    End If
 
                     ' Skips the Exit Do below, so the next pass takes the File.Exists branch and
                     ' reads the file just written.
