@@ -572,6 +572,12 @@ Partial Public Class frmPrincipal
             End If
 
         Catch excp As Exception
+            If thrAguardando IsNot Nothing Then
+                thrAguardando.Abort()
+
+                frmPrincipalEX.Activate()
+            End If
+
             MsgBox(excp.Message, MsgBoxStyle.Critical, strNomeSoftware)
 
             Dim salvarLog As System.IO.StreamWriter
