@@ -101,8 +101,10 @@ Partial Public Class frmProjeto
 
             If vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c" Or _
                vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c+" Or _
-               vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr" Or _
-               vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d" Then
+               vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Or _
+               vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d" Or _
+               vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d+" Or _
+               vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr" Then
                 If chkBxMestreSincLeds.Checked Then
                     intByteDados += 8
                 End If
@@ -552,7 +554,9 @@ Partial Public Class frmProjeto
                 If vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c" Or _
                    vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c+" Or _
                    vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Or _
-                   vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d" Then
+                   vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d" Or _
+                   vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d+" Or _
+                   vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr" Then
                     If chkBxMestreSincLeds.Checked Then
                         intByteDados += 8
                     End If
