@@ -190,6 +190,7 @@ Partial Public Class frmProjeto
         Call txtBxTempoQS_txtBxTempoQL_Leave(txtBxTempoQL, New System.EventArgs())
         Call txtBxVDCFiltro_txtBxVACFiltro_txtBxPtFiltro_Leave(txtBxVDCFiltro, New System.EventArgs())
         Call txtBxVDCFiltro_txtBxVACFiltro_txtBxPtFiltro_Leave(txtBxVACFiltro, New System.EventArgs())
+        Call txtBxVDCFiltro_txtBxVACFiltro_txtBxPtFiltro_Leave(txtBxPtFiltro, New System.EventArgs())
 
         'Arredonda Filtro entradas dupla alimentação
         For i = 1 To vetAnunciadoresAberto(intAnunciadorAtual).QtdePontos
