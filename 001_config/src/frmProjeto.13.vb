@@ -267,6 +267,12 @@ Partial Public Class frmProjeto
                         Application.DoEvents()
 
                     Catch ex As Exception
+                        Thread.CurrentThread.CurrentCulture = currentCultureThread
+                        btImportarExcel.Visible = True
+                        btExportToXFDF.Visible = True
+                        pgBrTempoOperacao.Visible = False
+                        appExcel.Quit()
+                        appExcel = Nothing
                         Throw ex
                     End Try
 
@@ -300,7 +306,7 @@ Partial Public Class frmProjeto
         If FBDSaveXFDF.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 ' The generator depends on the model. An unknown model writes nothing, and any
-                ' error is ignored without a message.
+                ' error is shown in a message.
                 If vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011b" Then
 
                     fcGeraXPDFME3011b()
@@ -324,6 +330,7 @@ Partial Public Class frmProjeto
                 End If
 
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, strNomeSoftware)
             End Try
         End If
 
