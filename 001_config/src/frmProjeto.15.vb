@@ -380,7 +380,7 @@ Partial Public Class frmProjeto
 
         If chkBxRCX6Q.Checked = True Then
             chkBxRCX6QLQS.Enabled = True
-            If vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011c+" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011cr" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011d+" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011dr" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011d" Then
+            If vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011c+" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011cr" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011d+" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011dr" And vetAnunciadoresAberto(intAnunciadorAtual).Modelo <> "ME3011e" Then
                 chkBxRCX6RE.Enabled = True
             End If
         Else
