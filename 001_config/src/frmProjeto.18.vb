@@ -268,9 +268,7 @@ Partial Public Class frmProjeto
                 End If
 
             Catch ex As Exception
-                If txtBx.Text = "" Then
-                    txtBx.Text = "2"
-                End If
+                txtBx.Text = "2"
             End Try
         Else
             Try
@@ -294,9 +292,7 @@ Partial Public Class frmProjeto
                 End If
 
             Catch ex As Exception
-                If txtBx.Text = "" Then
-                    txtBx.Text = "2,5"
-                End If
+                txtBx.Text = "2,5"
             End Try
         End If
     End Sub
