@@ -19,9 +19,8 @@ Partial Public Class frmProjeto
             [Global].vetAnunciadoresAberto([Global].intAnunciadorAtual).Modelo = "ME3011d+" Or _
             [Global].vetAnunciadoresAberto([Global].intAnunciadorAtual).Modelo = "ME3011dr" Then
             Try
-                ' Or evaluates both sides, so an empty box makes CDbl throw and the catch sets
-                ' "4", not "2".
-                If vtxtBxAtu.Text = "" Or CDbl(vtxtBxAtu.Text) < 2 Then vtxtBxAtu.Text = "2"
+                ' OrElse stops at an empty box, so CDbl is not reached and the box gets "2".
+                If vtxtBxAtu.Text = "" OrElse CDbl(vtxtBxAtu.Text) < 2 Then vtxtBxAtu.Text = "2"
 
                     ' CInt rounds halves to even, e.g. 6.5 gives 6 and 7.5 gives 8.
                     vtxtBxAtu.Text = Math.Round(CInt(vtxtBxAtu.Text))
@@ -33,8 +32,7 @@ Partial Public Class frmProjeto
                 If CDbl(vtxtBxAtu.Text) > 510 Then vtxtBxAtu.Text = "510"
 
             Catch ex As Exception
-                ' Non-numeric text is left as typed. Only an empty box gets a default.
-                If vtxtBxAtu.Text = "" Then vtxtBxAtu.Text = "4"
+                vtxtBxAtu.Text = "2"
             End Try
         Else
             Try
@@ -46,10 +44,10 @@ Partial Public Class frmProjeto
                 ' check then raises to 2.5.
                 vtxtBxAtu.Text = Math.Floor(CDbl(vtxtBxAtu.Text) / 2.5) * 2.5
                 If CDbl(vtxtBxAtu.Text) > 600 Then vtxtBxAtu.Text = "600"
-                If CDbl(vtxtBxAtu.Text) = 0 Then vtxtBxAtu.Text = "2,5"
+                If CDbl(vtxtBxAtu.Text) <= 0 Then vtxtBxAtu.Text = "2,5"
 
             Catch ex As Exception
-                If vtxtBxAtu.Text = "" Then vtxtBxAtu.Text = "2,5"
+                vtxtBxAtu.Text = "2,5"
             End Try
         End If
 
@@ -70,7 +68,7 @@ Partial Public Class frmProjeto
             [Global].vetAnunciadoresAberto([Global].intAnunciadorAtual).Modelo = "ME3011d+" Or _
             [Global].vetAnunciadoresAberto([Global].intAnunciadorAtual).Modelo = "ME3011dr" Then
             Try
-                If vtxtBxAtu.Text = "" Or CDbl(vtxtBxAtu.Text) < 2 Then vtxtBxAtu.Text = "2"
+                If vtxtBxAtu.Text <> "" AndAlso CDbl(vtxtBxAtu.Text) < 1 Then vtxtBxAtu.Text = "2"
 
             Catch ex As Exception
                 If vtxtBxAtu.Text = "" Then vtxtBxAtu.Text = "4"
