@@ -119,10 +119,10 @@ Partial Public Class frmProjeto
 
         Try
             For cont = 1 To vetAnunciadoresAberto(intAnunciadorAtual).QtdePontos
-                ' Here label 5 is always tested against the VDC boxes and label 6 against the VAC
-                ' boxes, whatever the model.
-                If Not (vetLabelsAn(5).TabIndex = vetLabelsAnOrdem(cont).TabIndex And chkBxVDCHabilitado.Checked And chkBxVDCJanelaTeclado.Checked) Then
-                    If Not (vetLabelsAn(6).TabIndex = vetLabelsAnOrdem(cont).TabIndex And chkBxVACHabilitado.Checked And chkBxVACJanelaTeclado.Checked) Then
+                ' On ME3011b label 5 is tested against the VDC boxes and label 6 against the VAC
+                ' boxes. On the other models they are swapped.
+                If Not (vetLabelsAn(IIf(vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011b", 5, 6)).TabIndex = vetLabelsAnOrdem(cont).TabIndex And chkBxVDCHabilitado.Checked And chkBxVDCJanelaTeclado.Checked) Then
+                    If Not (vetLabelsAn(IIf(vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011b", 6, 5)).TabIndex = vetLabelsAnOrdem(cont).TabIndex And chkBxVACHabilitado.Checked And chkBxVACJanelaTeclado.Checked) Then
                         PontosAberto(intAnunciadorAtual, cont).ModoISA = cmbBxPtModoISA.SelectedIndex
                         PontosAberto(intAnunciadorAtual, cont).Atividade = cmbBxPtAtividade.SelectedIndex
                         PontosAberto(intAnunciadorAtual, cont).SireneInterna = cmbBxPtSireneInterna.SelectedIndex
