@@ -700,7 +700,7 @@ Partial Public Class frmProjeto
                     AnunciadorTemp.IRIGB = 0
                 End If
 
-                If vetAnunciadoresAberto(0).Modelo <> "ME3011c+" And vetAnunciadoresAberto(0).Modelo <> "ME3011cr" And vetAnunciadoresAberto(0).Modelo <> "ME3011d+" And vetAnunciadoresAberto(0).Modelo <> "ME3011dr" Then
+                If AnunciadorTemp.Modelo <> "ME3011c+" And AnunciadorTemp.Modelo <> "ME3011cr" And AnunciadorTemp.Modelo <> "ME3011d+" And AnunciadorTemp.Modelo <> "ME3011dr" Then
                     If (EnviaDados.BytesRx(1) And &H20) = &H20 Then
                         AnunciadorTemp.RCX4RE = 1
                     Else
