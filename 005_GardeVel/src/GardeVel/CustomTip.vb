@@ -68,6 +68,7 @@ Partial Public Class CustomTip
         ToopTip.AutoPopDelay = AutoPopDelay
         ToopTip.InitialDelay = InitialDelay
         ToopTip.ReshowDelay = ReshowDelay
+        Err.Clear()
         ToopTip.SetToolTip(Control, Caption)
 
         ' Looks up an earlier tooltip for this control, keyed by the control's handle string. If
@@ -261,6 +262,7 @@ Partial Public Class CustomTip
         ' skipped and the earlier value stays.
         ToopTip.InitialDelay = InitialDelay
         ToopTip.ReshowDelay = ReshowDelay
+        Err.Clear()
 
         ToopTip.SetToolTip(Control, Caption)
 
@@ -417,6 +419,7 @@ Partial Public Class CustomTip
         ' delay stays.
         ToopTip.InitialDelay = InitialDelay
         ToopTip.ReshowDelay = ReshowDelay
+        Err.Clear()
 
         ToopTip.SetToolTip(Control, Caption)
 
@@ -578,6 +581,7 @@ Partial Public Class CustomTip
         ' A negative delay makes ToolTip raise. The assignment is then skipped and the previous
         ' value stays.
         ToopTip.ReshowDelay = ReshowDelay
+        Err.Clear()
 
         ToopTip.SetToolTip(Control, Caption)
 
