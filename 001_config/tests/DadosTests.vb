@@ -15,6 +15,7 @@ Public Class DadosTests
     Implements IDisposable
 
     Private lstMensagens As New List(Of String)
+    Private strPastaNaSegundaMensagem As String
     Private WithEvents tmrMensagens As New System.Windows.Forms.Timer With {.Interval = 50}
 
     Public Sub New()
@@ -42,6 +43,7 @@ Public Class DadosTests
             If f.GetType().Name = "MessageBoxForm" Then
                 lstMensagens.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                 f.Close()
+                If lstMensagens.Count = 2 AndAlso strPastaNaSegundaMensagem IsNot Nothing Then Directory.CreateDirectory(strPastaNaSegundaMensagem)
             End If
         Next
     End Sub
@@ -166,6 +168,25 @@ Public Class DadosTests
         Assert.Equal(0, a.fcObterPontosAnunciador().Tables("Ponto").Rows.Count)
         Assert.False(a.fcVerificaExisteAnunciador())
         Assert.Single(lstMensagens)
+    End Sub
+
+    ''' <summary>
+    ''' A language file without a byte-order mark is read as UTF-8, and a language whose file can't
+    ''' be written is reported once instead of being retried for ever (a second try would find the
+    ''' folder that the second message creates).
+    ''' </summary>
+    <Fact>
+    Public Sub IdiomaSemBOMEmUTF8EIdiomaQueNaoPodeSerGravado()
+        File.WriteAllLines(Path.Combine([Global].g_DataFilesFolder, "Galego.txt"), {"Ação", "ME3011c+"}, New Text.UTF8Encoding(False))
+        [Global].xml.alterarConfig("Linguagem", "Galego")
+        Call New clsTratamentoIdioma().fcCapturaIdioma()
+        Assert.Equal(New String() {"Ação", "ME3011c+"}, New String() {[Global].vetTextosIdioma(0), [Global].vetTextosIdioma(1)})
+
+        strPastaNaSegundaMensagem = Path.Combine([Global].g_DataFilesFolder, "Sem")
+        [Global].xml.alterarConfig("Linguagem", "Sem/Pasta")
+        Call New clsTratamentoIdioma().fcCapturaIdioma()
+        Assert.Single(lstMensagens)
+        Assert.Equal("Ação", [Global].vetTextosIdioma(0))
     End Sub
 
     <Fact>
