@@ -7,7 +7,7 @@ Imports System.Threading
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The data classes (issue 5) against a copy of the DBHMBMEC.mdb that the build makes from
+''' The data classes against a copy of the DBHMBMEC.mdb that the build makes from
 ''' DBHMBMEC.sql, through the OleDb stand-in, with the shipped settings and language files. Each test
 ''' gets its own data folder under the scratch XDG_DATA_HOME; message boxes are noted and closed.
 ''' </summary>

@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports config
 
 ''' <summary>
-''' The Project menu and toolbar (issue 9): new, open, save, save as, close, delete and default
+''' The Project menu and toolbar: new, open, save, save as, close, delete and default
 ''' values, through the menu items and toolbar buttons of the main window, with the program's
 ''' dialogs answered by RespostasProjeto. Each test gets its own data folder under the scratch
 ''' XDG_DATA_HOME, holding a fresh copy of the database.

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports config
 
 ''' <summary>
-''' Users, password control, language, help and tray (issue 11). Each test gets its own data
+''' Users, password control, language, help and tray. Each test gets its own data
 ''' folder (under the scratch XDG_DATA_HOME) holding a fresh copy of the database.
 ''' </summary>
 Public Class UsuariosTests
