@@ -436,7 +436,7 @@ Partial Public Class frmPrincipal
     Public Sub fcSalvarProjeto()
 
         Try
-            Dim qtdeGESALocal As Integer = 0
+            Dim numAnunciadorLocal As Integer = 0
             Dim numPontoLocal As Integer = 0
 
             Dim boolProjetoAberto As Boolean = False
@@ -483,21 +483,21 @@ Partial Public Class frmPrincipal
 
                 ' Indices run from 0 to QtdeAnunciadores - 1. With zero annunciators the loop is
                 ' skipped, and the thread is still stopped below.
-                For qtdeGESALocal = 0 To ProjetoAtual.QtdeAnunciadores - 1
+                For numAnunciadorLocal = 0 To ProjetoAtual.QtdeAnunciadores - 1
 
-                    Dim formacao As String = vetAnunciadoresAberto(qtdeGESALocal).Formacao
+                    Dim formacao As String = vetAnunciadoresAberto(numAnunciadorLocal).Formacao
 
                     ' For these four models, Formacao is converted with GetFormationFromString
                     ' just for the save call below. The model names must match exactly, including
                     ' case and the suffixes.
-                    If vetAnunciadoresAberto(qtdeGESALocal).Modelo = "ME3011c" Or vetAnunciadoresAberto(qtdeGESALocal).Modelo = "ME3011c+" Or vetAnunciadoresAberto(qtdeGESALocal).Modelo = "ME3011cr" Or vetAnunciadoresAberto(qtdeGESALocal).Modelo = "ME3011e" Then
-                        vetAnunciadoresAberto(qtdeGESALocal).Formacao = GetFormationFromString(vetAnunciadoresAberto(qtdeGESALocal).Modelo, vetAnunciadoresAberto(qtdeGESALocal).Formacao)
+                    If vetAnunciadoresAberto(numAnunciadorLocal).Modelo = "ME3011c" Or vetAnunciadoresAberto(numAnunciadorLocal).Modelo = "ME3011c+" Or vetAnunciadoresAberto(numAnunciadorLocal).Modelo = "ME3011cr" Or vetAnunciadoresAberto(numAnunciadorLocal).Modelo = "ME3011e" Then
+                        vetAnunciadoresAberto(numAnunciadorLocal).Formacao = GetFormationFromString(vetAnunciadoresAberto(numAnunciadorLocal).Modelo, vetAnunciadoresAberto(numAnunciadorLocal).Formacao)
                     End If
 
                     ' On any failed write the wait thread is stopped, the main form is reactivated
                     ' and the sub returns. Annunciators saved before the failure stay saved; later
                     ' ones are not touched.
-                    If Not vetAnunciadoresAberto(qtdeGESALocal).fcAtualizarAnunciador Then
+                    If Not vetAnunciadoresAberto(numAnunciadorLocal).fcAtualizarAnunciador Then
                         thrAguardando.Abort()
 
                         frmPrincipalEX.Activate()
@@ -507,61 +507,61 @@ Partial Public Class frmPrincipal
                     ' Puts back the Formacao read before the save, so the object in memory keeps
                     ' the value the editor uses. This runs only after fcAtualizarAnunciador
                     ' succeeds; on failure the sub returns with the converted value still set.
-                    vetAnunciadoresAberto(qtdeGESALocal).Formacao = formacao
+                    vetAnunciadoresAberto(numAnunciadorLocal).Formacao = formacao
 
                     'Se alterou a quantidade de pontos, é necessário atualizar o vetor de pontos
-                    If vetAnunciadoresAberto(qtdeGESALocal).QtdePontos <> vetAnunciadores(qtdeGESALocal).QtdePontos Then
+                    If vetAnunciadoresAberto(numAnunciadorLocal).QtdePontos <> vetAnunciadores(numAnunciadorLocal).QtdePontos Then
                         ' The point count shrank, so the extra points are deleted from storage and
                         ' from Pontos. Points are numbered from 1; going from 16 to 12 deletes
                         ' points 13 to 16.
-                        If vetAnunciadoresAberto(qtdeGESALocal).QtdePontos < vetAnunciadores(qtdeGESALocal).QtdePontos Then
-                            For numPontoLocal = vetAnunciadoresAberto(qtdeGESALocal).QtdePontos + 1 To vetAnunciadores(qtdeGESALocal).QtdePontos
-                                If Not Pontos(qtdeGESALocal, numPontoLocal).fcExcluirPonto Then
+                        If vetAnunciadoresAberto(numAnunciadorLocal).QtdePontos < vetAnunciadores(numAnunciadorLocal).QtdePontos Then
+                            For numPontoLocal = vetAnunciadoresAberto(numAnunciadorLocal).QtdePontos + 1 To vetAnunciadores(numAnunciadorLocal).QtdePontos
+                                If Not Pontos(numAnunciadorLocal, numPontoLocal).fcExcluirPonto Then
                                     thrAguardando.Abort()
 
                                     frmPrincipalEX.Activate()
                                     Exit Sub
                                 End If
-                                Pontos(qtdeGESALocal, numPontoLocal) = Nothing
+                                Pontos(numAnunciadorLocal, numPontoLocal) = Nothing
                             Next
                         Else
                             ' The point count grew, so only the new points are inserted. Going
                             ' from 12 to 16 inserts points 13 to 16, taken from PontosAberto.
-                            For numPontoLocal = vetAnunciadores(qtdeGESALocal).QtdePontos + 1 To vetAnunciadoresAberto(qtdeGESALocal).QtdePontos
-                                If Not PontosAberto(qtdeGESALocal, numPontoLocal).fcInserirPonto Then
+                            For numPontoLocal = vetAnunciadores(numAnunciadorLocal).QtdePontos + 1 To vetAnunciadoresAberto(numAnunciadorLocal).QtdePontos
+                                If Not PontosAberto(numAnunciadorLocal, numPontoLocal).fcInserirPonto Then
                                     thrAguardando.Abort()
 
                                     frmPrincipalEX.Activate()
                                     Exit Sub
                                 End If
-                                Pontos(qtdeGESALocal, numPontoLocal) = New Ponto(ProjetoAtual.NomeProjeto, vetAnunciadoresAberto(qtdeGESALocal).IDAnunciador, PontosAberto(qtdeGESALocal, numPontoLocal).NumPonto, PontosAberto(qtdeGESALocal, numPontoLocal).ModoISA, PontosAberto(qtdeGESALocal, numPontoLocal).Atividade, PontosAberto(qtdeGESALocal, numPontoLocal).SireneInterna, CInt(PontosAberto(qtdeGESALocal, numPontoLocal).Filtro), PontosAberto(qtdeGESALocal, numPontoLocal).Prescaler, PontosAberto(qtdeGESALocal, numPontoLocal).Ton, PontosAberto(qtdeGESALocal, numPontoLocal).Toff, PontosAberto(qtdeGESALocal, numPontoLocal).RCX4, PontosAberto(qtdeGESALocal, numPontoLocal).RCX5, PontosAberto(qtdeGESALocal, numPontoLocal).RCX6, PontosAberto(qtdeGESALocal, numPontoLocal).E1, PontosAberto(qtdeGESALocal, numPontoLocal).E2, PontosAberto(qtdeGESALocal, numPontoLocal).E3, PontosAberto(qtdeGESALocal, numPontoLocal).E4, PontosAberto(qtdeGESALocal, numPontoLocal).E5, PontosAberto(qtdeGESALocal, numPontoLocal).E6, PontosAberto(qtdeGESALocal, numPontoLocal).E7, PontosAberto(qtdeGESALocal, numPontoLocal).E8, PontosAberto(qtdeGESALocal, numPontoLocal).E9, PontosAberto(qtdeGESALocal, numPontoLocal).EntradaFisica, PontosAberto(qtdeGESALocal, numPontoLocal).Tag, PontosAberto(qtdeGESALocal, numPontoLocal).Descricao, PontosAberto(qtdeGESALocal, numPontoLocal).Cor)
+                                Pontos(numAnunciadorLocal, numPontoLocal) = New Ponto(ProjetoAtual.NomeProjeto, vetAnunciadoresAberto(numAnunciadorLocal).IDAnunciador, PontosAberto(numAnunciadorLocal, numPontoLocal).NumPonto, PontosAberto(numAnunciadorLocal, numPontoLocal).ModoISA, PontosAberto(numAnunciadorLocal, numPontoLocal).Atividade, PontosAberto(numAnunciadorLocal, numPontoLocal).SireneInterna, CInt(PontosAberto(numAnunciadorLocal, numPontoLocal).Filtro), PontosAberto(numAnunciadorLocal, numPontoLocal).Prescaler, PontosAberto(numAnunciadorLocal, numPontoLocal).Ton, PontosAberto(numAnunciadorLocal, numPontoLocal).Toff, PontosAberto(numAnunciadorLocal, numPontoLocal).RCX4, PontosAberto(numAnunciadorLocal, numPontoLocal).RCX5, PontosAberto(numAnunciadorLocal, numPontoLocal).RCX6, PontosAberto(numAnunciadorLocal, numPontoLocal).E1, PontosAberto(numAnunciadorLocal, numPontoLocal).E2, PontosAberto(numAnunciadorLocal, numPontoLocal).E3, PontosAberto(numAnunciadorLocal, numPontoLocal).E4, PontosAberto(numAnunciadorLocal, numPontoLocal).E5, PontosAberto(numAnunciadorLocal, numPontoLocal).E6, PontosAberto(numAnunciadorLocal, numPontoLocal).E7, PontosAberto(numAnunciadorLocal, numPontoLocal).E8, PontosAberto(numAnunciadorLocal, numPontoLocal).E9, PontosAberto(numAnunciadorLocal, numPontoLocal).EntradaFisica, PontosAberto(numAnunciadorLocal, numPontoLocal).Tag, PontosAberto(numAnunciadorLocal, numPontoLocal).Descricao, PontosAberto(numAnunciadorLocal, numPontoLocal).Cor)
                             Next
                         End If
                     End If
 
                     'Se não alterou a quantidade de pontos, é necessário atualizar o vetor de pontos de qualquer jeito.
-                    For numPontoLocal = 1 To vetAnunciadoresAberto(qtdeGESALocal).QtdePontos
-                        If Not PontosAberto(qtdeGESALocal, numPontoLocal).fcAtualizarPonto Then
+                    For numPontoLocal = 1 To vetAnunciadoresAberto(numAnunciadorLocal).QtdePontos
+                        If Not PontosAberto(numAnunciadorLocal, numPontoLocal).fcAtualizarPonto Then
                             thrAguardando.Abort()
 
                             frmPrincipalEX.Activate()
                             Exit Sub
                         End If
 
-                        Pontos(qtdeGESALocal, numPontoLocal) = Nothing
+                        Pontos(numAnunciadorLocal, numPontoLocal) = Nothing
                         ' A new Ponto is built from the edited values, so Pontos never holds the
                         ' same object as PontosAberto. Filtro goes through CInt, so it must hold a
                         ' value that converts to an integer.
-                        Pontos(qtdeGESALocal, numPontoLocal) = New Ponto(ProjetoAtual.NomeProjeto, vetAnunciadoresAberto(qtdeGESALocal).IDAnunciador, PontosAberto(qtdeGESALocal, numPontoLocal).NumPonto, PontosAberto(qtdeGESALocal, numPontoLocal).ModoISA, PontosAberto(qtdeGESALocal, numPontoLocal).Atividade, PontosAberto(qtdeGESALocal, numPontoLocal).SireneInterna, CInt(PontosAberto(qtdeGESALocal, numPontoLocal).Filtro), PontosAberto(qtdeGESALocal, numPontoLocal).Prescaler, PontosAberto(qtdeGESALocal, numPontoLocal).Ton, PontosAberto(qtdeGESALocal, numPontoLocal).Toff, PontosAberto(qtdeGESALocal, numPontoLocal).RCX4, PontosAberto(qtdeGESALocal, numPontoLocal).RCX5, PontosAberto(qtdeGESALocal, numPontoLocal).RCX6, PontosAberto(qtdeGESALocal, numPontoLocal).E1, PontosAberto(qtdeGESALocal, numPontoLocal).E2, PontosAberto(qtdeGESALocal, numPontoLocal).E3, PontosAberto(qtdeGESALocal, numPontoLocal).E4, PontosAberto(qtdeGESALocal, numPontoLocal).E5, PontosAberto(qtdeGESALocal, numPontoLocal).E6, PontosAberto(qtdeGESALocal, numPontoLocal).E7, PontosAberto(qtdeGESALocal, numPontoLocal).E8, PontosAberto(qtdeGESALocal, numPontoLocal).E9, PontosAberto(qtdeGESALocal, numPontoLocal).EntradaFisica, PontosAberto(qtdeGESALocal, numPontoLocal).Tag, PontosAberto(qtdeGESALocal, numPontoLocal).Descricao, PontosAberto(qtdeGESALocal, numPontoLocal).Cor)
+                        Pontos(numAnunciadorLocal, numPontoLocal) = New Ponto(ProjetoAtual.NomeProjeto, vetAnunciadoresAberto(numAnunciadorLocal).IDAnunciador, PontosAberto(numAnunciadorLocal, numPontoLocal).NumPonto, PontosAberto(numAnunciadorLocal, numPontoLocal).ModoISA, PontosAberto(numAnunciadorLocal, numPontoLocal).Atividade, PontosAberto(numAnunciadorLocal, numPontoLocal).SireneInterna, CInt(PontosAberto(numAnunciadorLocal, numPontoLocal).Filtro), PontosAberto(numAnunciadorLocal, numPontoLocal).Prescaler, PontosAberto(numAnunciadorLocal, numPontoLocal).Ton, PontosAberto(numAnunciadorLocal, numPontoLocal).Toff, PontosAberto(numAnunciadorLocal, numPontoLocal).RCX4, PontosAberto(numAnunciadorLocal, numPontoLocal).RCX5, PontosAberto(numAnunciadorLocal, numPontoLocal).RCX6, PontosAberto(numAnunciadorLocal, numPontoLocal).E1, PontosAberto(numAnunciadorLocal, numPontoLocal).E2, PontosAberto(numAnunciadorLocal, numPontoLocal).E3, PontosAberto(numAnunciadorLocal, numPontoLocal).E4, PontosAberto(numAnunciadorLocal, numPontoLocal).E5, PontosAberto(numAnunciadorLocal, numPontoLocal).E6, PontosAberto(numAnunciadorLocal, numPontoLocal).E7, PontosAberto(numAnunciadorLocal, numPontoLocal).E8, PontosAberto(numAnunciadorLocal, numPontoLocal).E9, PontosAberto(numAnunciadorLocal, numPontoLocal).EntradaFisica, PontosAberto(numAnunciadorLocal, numPontoLocal).Tag, PontosAberto(numAnunciadorLocal, numPontoLocal).Descricao, PontosAberto(numAnunciadorLocal, numPontoLocal).Cor)
                     Next
 
                     ' The saved array takes this annunciator only after it and all its points were
                     ' written, read back as a copy of its own so that the next save still sees a
                     ' change of QtdePontos. A failure earlier leaves the previous entry in vetAnunciadores.
-                    vetAnunciadores(qtdeGESALocal) = New Anunciador
-                    vetAnunciadores(qtdeGESALocal).NomeProjeto = vetAnunciadoresAberto(qtdeGESALocal).NomeProjeto
-                    vetAnunciadores(qtdeGESALocal).IDAnunciador = vetAnunciadoresAberto(qtdeGESALocal).IDAnunciador
-                    vetAnunciadores(qtdeGESALocal).fcObterAnunciador()
+                    vetAnunciadores(numAnunciadorLocal) = New Anunciador
+                    vetAnunciadores(numAnunciadorLocal).NomeProjeto = vetAnunciadoresAberto(numAnunciadorLocal).NomeProjeto
+                    vetAnunciadores(numAnunciadorLocal).IDAnunciador = vetAnunciadoresAberto(numAnunciadorLocal).IDAnunciador
+                    vetAnunciadores(numAnunciadorLocal).fcObterAnunciador()
                 Next
 
                 ' The normal end uses the same shutdown as the failure exits: stop the wait
