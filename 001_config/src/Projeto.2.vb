@@ -11,18 +11,18 @@ Partial Public Class Projeto
 	''' </summary>
 	Public Shared Function fcObterProjetos() As DataSet
 
-		Dim cnFormacao As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
-		Dim cmFormacao As New OleDb.OleDbCommand
+		Dim cnProjeto As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
+		Dim cmProjeto As New OleDb.OleDbCommand
 		Dim dataAdapter As New OleDb.OleDbDataAdapter
 		Dim dsProjetos As New DataSet
 
 		Try
 
-			cmFormacao.Connection = cnFormacao
-			cmFormacao.CommandType = CommandType.Text
-			cmFormacao.CommandText = "SELECT NomeProjeto from Projeto order by NomeProjeto"
+			cmProjeto.Connection = cnProjeto
+			cmProjeto.CommandType = CommandType.Text
+			cmProjeto.CommandText = "SELECT NomeProjeto from Projeto order by NomeProjeto"
 
-			dataAdapter.SelectCommand = cmFormacao
+			dataAdapter.SelectCommand = cmProjeto
 			dataAdapter.Fill(dsProjetos, "Projeto")
 
 		Catch excecao As Exception

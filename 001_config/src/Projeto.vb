@@ -202,34 +202,34 @@ Public Class Projeto
 			
 			' The Jet 4.0 OLE DB provider exists only as a 32-bit component, so the process must
 			' run as 32-bit to open this database.
-			Dim cnFormacao As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
-			Dim cmFormacao As New OleDb.OleDbCommand
+			Dim cnProjeto As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
+			Dim cmProjeto As New OleDb.OleDbCommand
 			
-			cmFormacao.Connection = cnFormacao
-			cmFormacao.CommandType = CommandType.Text
-			cmFormacao.CommandText = "Insert into Projeto (NomeProjeto,DescricaoProjeto,DataCriacao,UsuarioCriacao,QtdeAnunciadores)" & " " & "Values(@NomeProjeto,@DescricaoProjeto,@DataCriacao,@UsuarioCriacao,@QtdeAnunciadores)"
+			cmProjeto.Connection = cnProjeto
+			cmProjeto.CommandType = CommandType.Text
+			cmProjeto.CommandText = "Insert into Projeto (NomeProjeto,DescricaoProjeto,DataCriacao,UsuarioCriacao,QtdeAnunciadores)" & " " & "Values(@NomeProjeto,@DescricaoProjeto,@DataCriacao,@UsuarioCriacao,@QtdeAnunciadores)"
 			
 			' These parameters are added in the same order as the columns in the VALUES list,
 			' because Jet matches them by position.
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.Char, 50))
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@DescricaoProjeto", OleDbType.Char, 255))
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@DataCriacao", OleDbType.DBTimeStamp))
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@UsuarioCriacao", OleDbType.Char, 50))
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@QtdeAnunciadores", OleDbType.Integer))
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.Char, 50))
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@DescricaoProjeto", OleDbType.Char, 255))
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@DataCriacao", OleDbType.DBTimeStamp))
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@UsuarioCriacao", OleDbType.Char, 50))
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@QtdeAnunciadores", OleDbType.Integer))
 			
-			cmFormacao.Parameters("@NomeProjeto").Value = NomeProjeto
-			cmFormacao.Parameters("@DescricaoProjeto").Value = DescricaoProjeto
+			cmProjeto.Parameters("@NomeProjeto").Value = NomeProjeto
+			cmProjeto.Parameters("@DescricaoProjeto").Value = DescricaoProjeto
 			' DataCriacao is a string bound as DBTimeStamp, so it must be convertible to a date
 			' when the command runs or the insert fails.
-			cmFormacao.Parameters("@DataCriacao").Value = DataCriacao
-			cmFormacao.Parameters("@UsuarioCriacao").Value = UsuarioCriacao
-			cmFormacao.Parameters("@QtdeAnunciadores").Value = QtdeAnunciadores
+			cmProjeto.Parameters("@DataCriacao").Value = DataCriacao
+			cmProjeto.Parameters("@UsuarioCriacao").Value = UsuarioCriacao
+			cmProjeto.Parameters("@QtdeAnunciadores").Value = QtdeAnunciadores
 			
-			cnFormacao.Open()
+			cnProjeto.Open()
 			Try
-				cmFormacao.ExecuteNonQuery()
+				cmProjeto.ExecuteNonQuery()
 			Finally
-				cnFormacao.Close()
+				cnProjeto.Close()
 			End Try
 			
 			fcInserirProjeto = True
@@ -259,23 +259,23 @@ Public Class Projeto
 	Public Function fcExcluirProjeto() As Boolean
 		Try
 			
-			Dim cnFormacao As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
-			Dim cmFormacao As New OleDb.OleDbCommand
+			Dim cnProjeto As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
+			Dim cmProjeto As New OleDb.OleDbCommand
 			
-			cmFormacao.Connection = cnFormacao
-			cmFormacao.CommandType = CommandType.Text
-			cmFormacao.CommandText = "DELETE FROM Projeto WHERE NomeProjeto=@NomeProjeto"
+			cmProjeto.Connection = cnProjeto
+			cmProjeto.CommandType = CommandType.Text
+			cmProjeto.CommandText = "DELETE FROM Projeto WHERE NomeProjeto=@NomeProjeto"
 			
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.Char, 50))
-			cmFormacao.Parameters("@NomeProjeto").Value = NomeProjeto
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.Char, 50))
+			cmProjeto.Parameters("@NomeProjeto").Value = NomeProjeto
 			
-			cnFormacao.Open()
+			cnProjeto.Open()
 			' The affected row count is not checked, so deleting a name that does not exist still
 			' returns True.
 			Try
-				cmFormacao.ExecuteNonQuery()
+				cmProjeto.ExecuteNonQuery()
 			Finally
-				cnFormacao.Close()
+				cnProjeto.Close()
 			End Try
 			
 			fcExcluirProjeto = True
@@ -351,37 +351,37 @@ Public Class Projeto
 		
 		Try
 			
-			Dim cnFormacao As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
-			Dim cmFormacao As New OleDb.OleDbCommand
+			Dim cnProjeto As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
+			Dim cmProjeto As New OleDb.OleDbCommand
 			Dim drProjeto As DataRow
-			Dim dsTest As New DataSet
+			Dim dsProjeto As New DataSet
 			Dim dataAdapter As New OleDb.OleDbDataAdapter
 			
-			cmFormacao.Connection = cnFormacao
-			cmFormacao.CommandType = CommandType.Text
-			cmFormacao.CommandText = "SELECT DescricaoProjeto,DataCriacao,UsuarioCriacao,QtdeAnunciadores from Projeto where NomeProjeto=@NomeProjeto"
+			cmProjeto.Connection = cnProjeto
+			cmProjeto.CommandType = CommandType.Text
+			cmProjeto.CommandText = "SELECT DescricaoProjeto,DataCriacao,UsuarioCriacao,QtdeAnunciadores from Projeto where NomeProjeto=@NomeProjeto"
 			
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.Char, 50))
-			cmFormacao.Parameters("@NomeProjeto").Value = NomeProjeto
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.Char, 50))
+			cmProjeto.Parameters("@NomeProjeto").Value = NomeProjeto
 			
-			dataAdapter.SelectCommand = cmFormacao
+			dataAdapter.SelectCommand = cmProjeto
 			
-			cnFormacao.Open()
+			cnProjeto.Open()
 			Try
-				cmFormacao.ExecuteNonQuery()
+				cmProjeto.ExecuteNonQuery()
 			Finally
-				cnFormacao.Close()
+				cnProjeto.Close()
 			End Try
 			
 			' Fill opens the closed connection itself and closes it again, so the Close above does
 			' not stop it.
-			dataAdapter.Fill(dsTest, "Projeto")
+			dataAdapter.Fill(dsProjeto, "Projeto")
 			
-			If dsTest.Tables("Projeto").Rows.Count > 0 Then
+			If dsProjeto.Tables("Projeto").Rows.Count > 0 Then
 				
 				' Only the first matching row is read; any other rows with the same name are
 				' ignored.
-				drProjeto = dsTest.Tables("Projeto").Rows(0)
+				drProjeto = dsProjeto.Tables("Projeto").Rows(0)
 				
 				' CStr throws on a DBNull column, and the Catch below then reports the error and
 				' returns False.
@@ -416,26 +416,26 @@ Public Class Projeto
 	''' </summary>
 	Public Function fcObterAnunciadores() As DataSet
 		
-		Dim cnFormacao As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
-		Dim cmFormacao As New OleDb.OleDbCommand
+		Dim cnProjeto As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER;Data Source=" & g_DataFilesFolder & "\DBHMBMEC.mdb")
+		Dim cmProjeto As New OleDb.OleDbCommand
 		Dim dataAdapter As New OleDb.OleDbDataAdapter
-		Dim dsTest2 As New dsAnunciador
+		Dim dsAnunciadores As New dsAnunciador
 		
 		Try
 			
-			cmFormacao.Connection = cnFormacao
-			cmFormacao.CommandType = CommandType.Text
-			cmFormacao.CommandText = "SELECT NomeProjeto,IDAnunciador,NomeAnunciador,Modelo,QtdePontos,Formacao,FormacaoV,FormacaoH,ConfigTeclado,SLAutomatica,SLSimultanea,TesteLuminoso,TesteFuncional,TesteLuminosoSonoro,SleepSonoro,SleepLuminoso,SleepRemoto,SireneInterna,EntradaLogica,MestreSincLeds,RCX4Energ,RCX5Energ,RCX6Energ,E1Energ,E2Energ,E3Energ,E4Energ,E5Energ,E6Energ,E7Energ,E8Energ,E9Energ,RCX4Q,RCX4QLQS,RCX4RE,RCX5Q,RCX5QLQS,RCX5RE,RCX6Q,RCX6QLQS,RCX6RE,E1Q,E1QLQS,E2Q,E2QLQS,E3Q,E3QLQS,E4Q,E4QLQS,E5Q,E5QLQS,E6Q,E6QLQS,E7Q,E7QLQS,E8Q,E8QLQS,E9Q,E9QLQS,AlarmeQuitante,RegistroEventos,RTC,RTCSinc,IRIGB,LedFalha,TempoQS,TempoQL,Modbus,Delay485,EnderecoModbus,VelocidadeModbus,ParidadeModbus,BitsDadosModbus,StopBitsModbus,VDCModoISA,VDCAtividade,VDCSireneInterna,VDCFiltro,VDCPrescaler,VDCTon,VDCToff,VDCRCX4,VDCRCX5,VDCRCX6,VDCE1,VDCE2,VDCE3,VDCE4,VDCE5,VDCE6,VDCE7,VDCE8,VDCE9,VDCJanelaTeclado,VDCHabilitado,VACModoISA,VACAtividade,VACSireneInterna,VACFiltro,VACPrescaler,VACTon,VACToff,VACRCX4,VACRCX5,VACRCX6,VACE1,VACE2,VACE3,VACE4,VACE5,VACE6,VACE7,VACE8,VACE9,VACJanelaTeclado,VACHabilitado from Anunciador where NomeProjeto=@NomeProjeto"
+			cmProjeto.Connection = cnProjeto
+			cmProjeto.CommandType = CommandType.Text
+			cmProjeto.CommandText = "SELECT NomeProjeto,IDAnunciador,NomeAnunciador,Modelo,QtdePontos,Formacao,FormacaoV,FormacaoH,ConfigTeclado,SLAutomatica,SLSimultanea,TesteLuminoso,TesteFuncional,TesteLuminosoSonoro,SleepSonoro,SleepLuminoso,SleepRemoto,SireneInterna,EntradaLogica,MestreSincLeds,RCX4Energ,RCX5Energ,RCX6Energ,E1Energ,E2Energ,E3Energ,E4Energ,E5Energ,E6Energ,E7Energ,E8Energ,E9Energ,RCX4Q,RCX4QLQS,RCX4RE,RCX5Q,RCX5QLQS,RCX5RE,RCX6Q,RCX6QLQS,RCX6RE,E1Q,E1QLQS,E2Q,E2QLQS,E3Q,E3QLQS,E4Q,E4QLQS,E5Q,E5QLQS,E6Q,E6QLQS,E7Q,E7QLQS,E8Q,E8QLQS,E9Q,E9QLQS,AlarmeQuitante,RegistroEventos,RTC,RTCSinc,IRIGB,LedFalha,TempoQS,TempoQL,Modbus,Delay485,EnderecoModbus,VelocidadeModbus,ParidadeModbus,BitsDadosModbus,StopBitsModbus,VDCModoISA,VDCAtividade,VDCSireneInterna,VDCFiltro,VDCPrescaler,VDCTon,VDCToff,VDCRCX4,VDCRCX5,VDCRCX6,VDCE1,VDCE2,VDCE3,VDCE4,VDCE5,VDCE6,VDCE7,VDCE8,VDCE9,VDCJanelaTeclado,VDCHabilitado,VACModoISA,VACAtividade,VACSireneInterna,VACFiltro,VACPrescaler,VACTon,VACToff,VACRCX4,VACRCX5,VACRCX6,VACE1,VACE2,VACE3,VACE4,VACE5,VACE6,VACE7,VACE8,VACE9,VACJanelaTeclado,VACHabilitado from Anunciador where NomeProjeto=@NomeProjeto"
 			
-			cmFormacao.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.VarChar, 50))
-			cmFormacao.Parameters("@NomeProjeto").Value = NomeProjeto
+			cmProjeto.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDbType.VarChar, 50))
+			cmProjeto.Parameters("@NomeProjeto").Value = NomeProjeto
 			
-			dataAdapter.SelectCommand = cmFormacao
+			dataAdapter.SelectCommand = cmProjeto
 			
-			cnFormacao.Open()
-			cmFormacao.ExecuteNonQuery()
-			dataAdapter.Fill(dsTest2, "Anunciador")
-			cnFormacao.Close()
+			cnProjeto.Open()
+			cmProjeto.ExecuteNonQuery()
+			dataAdapter.Fill(dsAnunciadores, "Anunciador")
+			cnProjeto.Close()
 			
 		Catch excecao As Exception
 			
@@ -446,12 +446,12 @@ Public Class Projeto
 			Writer.Close()
 			
 		Finally
-			cnFormacao.Close()
+			cnProjeto.Close()
 		End Try
 		
 		' The dataset is returned even after an error, so callers get an empty or partly filled
 		' dsAnunciador rather than Nothing.
-		fcObterAnunciadores = dsTest2
+		fcObterAnunciadores = dsAnunciadores
 		
 	End Function
 	
