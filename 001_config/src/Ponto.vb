@@ -498,7 +498,7 @@ Public Class Ponto
             Dim GrupoOleDb As New OleDb.OleDbDataAdapter
             Dim cmdComando As New OleDb.OleDbCommand
             Dim conOleDb As New OleDb.OleDbConnection("Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Data Source=" + g_DataFilesFolder + "\DBHMBMEC.mdb")
-            Dim dtsProjeto As New DataSet
+            Dim dtsPonto As New DataSet
 
             cmdComando.Connection = conOleDb
             cmdComando.CommandType = CommandType.Text
@@ -526,11 +526,11 @@ Public Class Ponto
 
             '*************************************************************************************
             'Retorno dos dados do projeto
-            GrupoOleDb.Fill(dtsProjeto, "Ponto")
+            GrupoOleDb.Fill(dtsPonto, "Ponto")
 
             ' With no matching row, Rows(0) throws, so a missing point gives False and the error
             ' message. If several rows match, only the first is read.
-            drLinha = dtsProjeto.Tables("Ponto").Rows(0)
+            drLinha = dtsPonto.Tables("Ponto").Rows(0)
             'When adding a column to select, you have to make sure the same columns exist in the database
             ModoISA = drLinha("ModoISA")
             Atividade = drLinha("Atividade")
@@ -580,81 +580,81 @@ Public Class Ponto
 
         Try
 
-            Dim strQueryInsertPonto As String
+            Dim strQueryAtualizarPonto As String
             Dim conOleDb As OleDb.OleDbConnection
             Dim strConexaoOleDb As String = "Provider = MicroSoft.JET.Oledb.4.0;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Data Source=" + g_DataFilesFolder + "\DBHMBMEC.mdb"
-            Dim cmdInsertPonto As OleDb.OleDbCommand
+            Dim cmdAtualizarPonto As OleDb.OleDbCommand
 
             conOleDb = New OleDb.OleDbConnection(strConexaoOleDb)
             ' CreateCommand attaches the connection, and CommandType stays at its default, Text.
-            cmdInsertPonto = conOleDb.CreateCommand()
+            cmdAtualizarPonto = conOleDb.CreateCommand()
 
-            strQueryInsertPonto = "update Ponto set ModoISA = @ModoISA, Atividade = @Atividade, SireneInterna = @SireneInterna, Filtro = @Filtro, Prescaler = @Prescaler, Ton = @Ton, Toff = @Toff, RCX4 = @RCX4, RCX5 = @RCX5, RCX6 = @RCX6, E1 = @E1, E2 = @E2, E3 = @E3, E4 = @E4, E5 = @E5, E6 = @E6, E7 = @E7, E8 = @E8, E9 = @E9, EntradaFisica = @EntradaFisica, Tag = @Tag, Descricao = @Descricao, Cor = @Cor where NomeProjeto = @NomeProjeto AND IDAnunciador = @IDAnunciador AND NumPonto = @NumPonto"
-            cmdInsertPonto.CommandText = strQueryInsertPonto
+            strQueryAtualizarPonto = "update Ponto set ModoISA = @ModoISA, Atividade = @Atividade, SireneInterna = @SireneInterna, Filtro = @Filtro, Prescaler = @Prescaler, Ton = @Ton, Toff = @Toff, RCX4 = @RCX4, RCX5 = @RCX5, RCX6 = @RCX6, E1 = @E1, E2 = @E2, E3 = @E3, E4 = @E4, E5 = @E5, E6 = @E6, E7 = @E7, E8 = @E8, E9 = @E9, EntradaFisica = @EntradaFisica, Tag = @Tag, Descricao = @Descricao, Cor = @Cor where NomeProjeto = @NomeProjeto AND IDAnunciador = @IDAnunciador AND NumPonto = @NumPonto"
+            cmdAtualizarPonto.CommandText = strQueryAtualizarPonto
 
             ' Jet OLE DB binds parameters by position, not by name. These Add calls must follow
             ' the order of the @ placeholders in the UPDATE text, which is why the key parameters
             ' come last.
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@ModoISA", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Atividade", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@SireneInterna", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Filtro", OleDb.OleDbType.Double))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Prescaler", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Ton", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Toff", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@RCX4", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@RCX5", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@RCX6", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E1", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E2", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E3", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E4", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E5", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E6", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E7", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E8", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@E9", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@EntradaFisica", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Tag", OleDb.OleDbType.Char, 50))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Descricao", OleDb.OleDbType.Char, 255))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@Cor", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@ModoISA", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Atividade", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@SireneInterna", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Filtro", OleDb.OleDbType.Double))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Prescaler", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Ton", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Toff", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@RCX4", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@RCX5", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@RCX6", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E1", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E2", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E3", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E4", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E5", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E6", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E7", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E8", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@E9", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@EntradaFisica", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Tag", OleDb.OleDbType.Char, 50))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Descricao", OleDb.OleDbType.Char, 255))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@Cor", OleDb.OleDbType.Integer))
             ' These are the key values of the WHERE clause. Moving them before the SET parameters
             ' would bind them to the wrong columns.
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDb.OleDbType.Char, 50))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@IDAnunciador", OleDb.OleDbType.Integer))
-            cmdInsertPonto.Parameters.Add(New OleDb.OleDbParameter("@NumPonto", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@NomeProjeto", OleDb.OleDbType.Char, 50))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@IDAnunciador", OleDb.OleDbType.Integer))
+            cmdAtualizarPonto.Parameters.Add(New OleDb.OleDbParameter("@NumPonto", OleDb.OleDbType.Integer))
 
-            cmdInsertPonto.Parameters("@ModoISA").Value = Me.ModoISA
-            cmdInsertPonto.Parameters("@Atividade").Value = Me.Atividade
-            cmdInsertPonto.Parameters("@SireneInterna").Value = Me.SireneInterna
-            cmdInsertPonto.Parameters("@Filtro").Value = Me.Filtro
-            cmdInsertPonto.Parameters("@Prescaler").Value = Me.Prescaler
-            cmdInsertPonto.Parameters("@Ton").Value = Me.Ton
-            cmdInsertPonto.Parameters("@Toff").Value = Me.Toff
-            cmdInsertPonto.Parameters("@RCX4").Value = Me.RCX4
-            cmdInsertPonto.Parameters("@RCX5").Value = Me.RCX5
-            cmdInsertPonto.Parameters("@RCX6").Value = Me.RCX6
-            cmdInsertPonto.Parameters("@E1").Value = Me.E1
-            cmdInsertPonto.Parameters("@E2").Value = Me.E2
-            cmdInsertPonto.Parameters("@E3").Value = Me.E3
-            cmdInsertPonto.Parameters("@E4").Value = Me.E4
-            cmdInsertPonto.Parameters("@E5").Value = Me.E5
-            cmdInsertPonto.Parameters("@E6").Value = Me.E6
-            cmdInsertPonto.Parameters("@E7").Value = Me.E7
-            cmdInsertPonto.Parameters("@E8").Value = Me.E8
-            cmdInsertPonto.Parameters("@E9").Value = Me.E9
-            cmdInsertPonto.Parameters("@EntradaFisica").Value = Me.EntradaFisica
+            cmdAtualizarPonto.Parameters("@ModoISA").Value = Me.ModoISA
+            cmdAtualizarPonto.Parameters("@Atividade").Value = Me.Atividade
+            cmdAtualizarPonto.Parameters("@SireneInterna").Value = Me.SireneInterna
+            cmdAtualizarPonto.Parameters("@Filtro").Value = Me.Filtro
+            cmdAtualizarPonto.Parameters("@Prescaler").Value = Me.Prescaler
+            cmdAtualizarPonto.Parameters("@Ton").Value = Me.Ton
+            cmdAtualizarPonto.Parameters("@Toff").Value = Me.Toff
+            cmdAtualizarPonto.Parameters("@RCX4").Value = Me.RCX4
+            cmdAtualizarPonto.Parameters("@RCX5").Value = Me.RCX5
+            cmdAtualizarPonto.Parameters("@RCX6").Value = Me.RCX6
+            cmdAtualizarPonto.Parameters("@E1").Value = Me.E1
+            cmdAtualizarPonto.Parameters("@E2").Value = Me.E2
+            cmdAtualizarPonto.Parameters("@E3").Value = Me.E3
+            cmdAtualizarPonto.Parameters("@E4").Value = Me.E4
+            cmdAtualizarPonto.Parameters("@E5").Value = Me.E5
+            cmdAtualizarPonto.Parameters("@E6").Value = Me.E6
+            cmdAtualizarPonto.Parameters("@E7").Value = Me.E7
+            cmdAtualizarPonto.Parameters("@E8").Value = Me.E8
+            cmdAtualizarPonto.Parameters("@E9").Value = Me.E9
+            cmdAtualizarPonto.Parameters("@EntradaFisica").Value = Me.EntradaFisica
             ' Unlike the insert, an empty Tag or Descricao is sent to the database unchanged here.
-            cmdInsertPonto.Parameters("@Tag").Value = Me.Tag
-            cmdInsertPonto.Parameters("@Descricao").Value = Me.Descricao
-            cmdInsertPonto.Parameters("@Cor").Value = Me.Cor
-            cmdInsertPonto.Parameters("@NomeProjeto").Value = NomeProjeto
-            cmdInsertPonto.Parameters("@IDAnunciador").Value = IDAnunciador
-            cmdInsertPonto.Parameters("@NumPonto").Value = NumPonto
+            cmdAtualizarPonto.Parameters("@Tag").Value = Me.Tag
+            cmdAtualizarPonto.Parameters("@Descricao").Value = Me.Descricao
+            cmdAtualizarPonto.Parameters("@Cor").Value = Me.Cor
+            cmdAtualizarPonto.Parameters("@NomeProjeto").Value = NomeProjeto
+            cmdAtualizarPonto.Parameters("@IDAnunciador").Value = IDAnunciador
+            cmdAtualizarPonto.Parameters("@NumPonto").Value = NumPonto
 
             Using conOleDb
                 conOleDb.Open()
-                cmdInsertPonto.ExecuteNonQuery()
+                cmdAtualizarPonto.ExecuteNonQuery()
                 conOleDb.Close()
             End Using
 
