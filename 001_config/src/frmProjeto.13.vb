@@ -309,23 +309,23 @@ Partial Public Class frmProjeto
                 ' error is shown in a message.
                 If vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011b" Then
 
-                    fcGeraXPDFME3011b()
+                    fcGeraXFDFME3011b()
 
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c" Or _
                 vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c+" Or _
                 vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Then
 
-                    fcGeraXPDFME3011c()
+                    fcGeraXFDFME3011c()
 
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d" Or _
                 vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d+" Or _
                 vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr" Then
 
-                    fcGeraXPDFME3011d()
+                    fcGeraXFDFME3011d()
 
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011e" Then
 
-                    fcGeraXPDFME3011e()
+                    fcGeraXFDFME3011e()
 
                 End If
 

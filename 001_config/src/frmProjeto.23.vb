@@ -11,7 +11,7 @@ Partial Public Class frmProjeto
     ''' ME3011b: one XFDF field per point of the grid, named after its cell, C(coluna)L(linha)
     ''' counted from 1. The keypad cells have no field.
     ''' </summary>
-    Private Sub fcGeraXPDFME3011b()
+    Private Sub fcGeraXFDFME3011b()
         Try
             fcGravaXFDF(fcCamposGrade(QTDECARACTERLINHA_B, QTDELINHAS_B))
         Catch ex As Exception
@@ -26,7 +26,7 @@ Partial Public Class frmProjeto
     ''' ME3011c, c+ and cr: as the b, one field per point, C(coluna)L(linha); each column is one
     ''' label strip of the panel.
     ''' </summary>
-    Private Sub fcGeraXPDFME3011c()
+    Private Sub fcGeraXFDFME3011c()
         Try
             fcGravaXFDF(fcCamposGrade(QTDECARACTERLINHA_C, QTDELINHAS_C))
         Catch ex As Exception
@@ -41,7 +41,7 @@ Partial Public Class frmProjeto
     ''' ME3011d, d+ and dr: one field per point, named after its module and its cell there,
     ''' M(modulo)C(coluna)L(linha) counted from 1.
     ''' </summary>
-    Private Sub fcGeraXPDFME3011d()
+    Private Sub fcGeraXFDFME3011d()
         Dim lstCampos As New List(Of String())
         Dim vetModulo(,) As Integer
         Dim intModulo, intLinha, intColuna, intPosicao As Integer
@@ -73,7 +73,7 @@ Partial Public Class frmProjeto
     ''' ME3011e: one field per point of the grid, C(coluna)L(linha); its keypad lies outside the
     ''' grid.
     ''' </summary>
-    Private Sub fcGeraXPDFME3011e()
+    Private Sub fcGeraXFDFME3011e()
         Try
             fcGravaXFDF(fcCamposGrade(QTDECARACTERLINHA_E, QTDELINHAS_E))
         Catch ex As Exception
