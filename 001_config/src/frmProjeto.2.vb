@@ -30,7 +30,7 @@ Partial Public Class frmProjeto
                 chkBxShowTag.Checked = False
             End If
 
-            Me.fcRedimenciona()
+            Me.fcRedimensiona()
 
             frmProjetoCarregado = True
 

@@ -5,7 +5,7 @@ Partial Public Class frmProjeto
     Inherits System.Windows.Forms.Form
 
     'Redimenciona formulário
-    Private Sub fcRedimenciona()
+    Private Sub fcRedimensiona()
         Try
 
             'Define tamanho do form
