@@ -71,8 +71,8 @@ namespace DemoRelease
 			this.Label2 = new System.Windows.Forms.Label();
 			this.Label8 = new System.Windows.Forms.Label();
 			this.Label1 = new System.Windows.Forms.Label();
-			this.cmdBackColor = new System.Windows.Forms.Button();
 			this.cmdForeColor = new System.Windows.Forms.Button();
+			this.cmdBackColor = new System.Windows.Forms.Button();
 			this.Command2 = new System.Windows.Forms.Button();
 			this.Command3 = new System.Windows.Forms.Button();
 			this.ColorDialog1 = new System.Windows.Forms.ColorDialog();
@@ -641,33 +641,33 @@ namespace DemoRelease
 			this.Label1.TabIndex = 4;
 			this.Label1.Text = "Background Color";
 			//
-			//cmdBackColor
-			//
-			this.cmdBackColor.BackColor = System.Drawing.SystemColors.Control;
-			this.cmdBackColor.Cursor = System.Windows.Forms.Cursors.Default;
-			this.cmdBackColor.Font = new System.Drawing.Font("Arial", System.Convert.ToSingle(8), System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, System.Convert.ToByte(0));
-			this.cmdBackColor.ForeColor = System.Drawing.SystemColors.ControlText;
-			this.cmdBackColor.Location = new System.Drawing.Point(472, 40);
-			this.cmdBackColor.Name = "cmdBackColor";
-			this.cmdBackColor.RightToLeft = System.Windows.Forms.RightToLeft.No;
-			this.cmdBackColor.Size = new System.Drawing.Size(49, 25);
-			this.cmdBackColor.TabIndex = 7;
-			this.cmdBackColor.Text = "Select";
-			this.ToolTip1.SetToolTip(this.cmdBackColor, " Select forecolor for tooltip ");
-			//
 			//cmdForeColor
 			//
 			this.cmdForeColor.BackColor = System.Drawing.SystemColors.Control;
 			this.cmdForeColor.Cursor = System.Windows.Forms.Cursors.Default;
 			this.cmdForeColor.Font = new System.Drawing.Font("Arial", System.Convert.ToSingle(8), System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, System.Convert.ToByte(0));
 			this.cmdForeColor.ForeColor = System.Drawing.SystemColors.ControlText;
-			this.cmdForeColor.Location = new System.Drawing.Point(472, 8);
+			this.cmdForeColor.Location = new System.Drawing.Point(472, 40);
 			this.cmdForeColor.Name = "cmdForeColor";
 			this.cmdForeColor.RightToLeft = System.Windows.Forms.RightToLeft.No;
 			this.cmdForeColor.Size = new System.Drawing.Size(49, 25);
-			this.cmdForeColor.TabIndex = 6;
+			this.cmdForeColor.TabIndex = 7;
 			this.cmdForeColor.Text = "Select";
-			this.ToolTip1.SetToolTip(this.cmdForeColor, " Select backcolor for tooltip ");
+			this.ToolTip1.SetToolTip(this.cmdForeColor, " Select forecolor for tooltip ");
+			//
+			//cmdBackColor
+			//
+			this.cmdBackColor.BackColor = System.Drawing.SystemColors.Control;
+			this.cmdBackColor.Cursor = System.Windows.Forms.Cursors.Default;
+			this.cmdBackColor.Font = new System.Drawing.Font("Arial", System.Convert.ToSingle(8), System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, System.Convert.ToByte(0));
+			this.cmdBackColor.ForeColor = System.Drawing.SystemColors.ControlText;
+			this.cmdBackColor.Location = new System.Drawing.Point(472, 8);
+			this.cmdBackColor.Name = "cmdBackColor";
+			this.cmdBackColor.RightToLeft = System.Windows.Forms.RightToLeft.No;
+			this.cmdBackColor.Size = new System.Drawing.Size(49, 25);
+			this.cmdBackColor.TabIndex = 6;
+			this.cmdBackColor.Text = "Select";
+			this.ToolTip1.SetToolTip(this.cmdBackColor, " Select backcolor for tooltip ");
 			//
 			//Command2
 			//
@@ -844,8 +844,8 @@ namespace DemoRelease
 			this.Controls.Add(this.frmIcons);
 			this.Controls.Add(this.txtTitle);
 			this.Controls.Add(this.frmStyle);
-			this.Controls.Add(this.cmdBackColor);
 			this.Controls.Add(this.cmdForeColor);
+			this.Controls.Add(this.cmdBackColor);
 			this.Controls.Add(this.picForeColor);
 			this.Controls.Add(this.picBackColor);
 			this.Controls.Add(this.txtText);

@@ -26,8 +26,8 @@ namespace DemoRelease
 		private RadioButton _optBalloon;
 		private RadioButton _optStandard;
 		private GroupBox _frmStyle;
-		private Button _cmdBackColor;
 		private Button _cmdForeColor;
+		private Button _cmdBackColor;
 		private PictureBox _picForeColor;
 		private PictureBox _picBackColor;
 		private TextBox _txtText;
@@ -159,16 +159,6 @@ namespace DemoRelease
 				}
 			}
 		}
-		public virtual Button cmdBackColor { get { return _cmdBackColor; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set {
-				if (_cmdBackColor != null) {
-					_cmdBackColor.Click -= cmdBackColor_Click;
-				}
-				_cmdBackColor = value;
-				if (_cmdBackColor != null) {
-					_cmdBackColor.Click += cmdBackColor_Click;
-				}
-			}
-		}
 		public virtual Button cmdForeColor { get { return _cmdForeColor; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set {
 				if (_cmdForeColor != null) {
 					_cmdForeColor.Click -= cmdForeColor_Click;
@@ -176,6 +166,16 @@ namespace DemoRelease
 				_cmdForeColor = value;
 				if (_cmdForeColor != null) {
 					_cmdForeColor.Click += cmdForeColor_Click;
+				}
+			}
+		}
+		public virtual Button cmdBackColor { get { return _cmdBackColor; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)] set {
+				if (_cmdBackColor != null) {
+					_cmdBackColor.Click -= cmdBackColor_Click;
+				}
+				_cmdBackColor = value;
+				if (_cmdBackColor != null) {
+					_cmdBackColor.Click += cmdBackColor_Click;
 				}
 			}
 		}
@@ -583,13 +583,13 @@ namespace DemoRelease
 			InitializeComponent();
 		}
 
-		private void cmdBackColor_Click(object eventSender, System.EventArgs eventArgs)
+		private void cmdForeColor_Click(object eventSender, System.EventArgs eventArgs)
 		{
 			ColorDialog1.ShowDialog();
 			picForeColor.BackColor = ColorDialog1.Color;
 		}
 
-		private void cmdForeColor_Click(object eventSender, System.EventArgs eventArgs)
+		private void cmdBackColor_Click(object eventSender, System.EventArgs eventArgs)
 		{
 			ColorDialog1.ShowDialog();
 			picBackColor.BackColor = ColorDialog1.Color;
