@@ -16,18 +16,18 @@ Public Class GardeVelTests
     <Fact>
     Public Sub GetTooltips_And_Tooltips_ReadTheSharedCollection()
         Dim Tip As New CustomTip
-        SharedState.TooltipTexts.Clear()
+        SharedState.TooltipHandles.Clear()
         Assert.Empty(Tip.GetTooltips())
 
-        SharedState.TooltipTexts.Add(101, "11")
-        SharedState.TooltipTexts.Add(202, "22")
-        SharedState.TooltipTexts.Add(303, "33")
+        SharedState.TooltipHandles.Add(101, "11")
+        SharedState.TooltipHandles.Add(202, "22")
+        SharedState.TooltipHandles.Add(303, "33")
         Assert.Equal(New String() {"101", "202", "303"}, Tip.GetTooltips())
-        Assert.Same(SharedState.TooltipTexts, Tip.Tooltips)
+        Assert.Same(SharedState.TooltipHandles, Tip.Tooltips)
 
-        SharedState.TooltipTexts.Remove("22")
+        SharedState.TooltipHandles.Remove("22")
         Assert.Equal(New String() {"101", "303"}, Tip.GetTooltips())
-        SharedState.TooltipTexts.Clear()
+        SharedState.TooltipHandles.Clear()
     End Sub
 
     ' The icon numbers sent with the title: 0 none, 1 info, 2 warning, 3 error.
@@ -37,30 +37,30 @@ Public Class GardeVelTests
     End Sub
 
     ' Clear ToolTips: ReleaseToolTip drops every entry of that tooltip, the control's text by the
-    ' handle in IconHandles, and leaves other tooltips alone; without user32 the window is not
+    ' handle in ControlHandles, and leaves other tooltips alone; without user32 the window is not
     ' destroyed, so it returns False.
     <Fact>
     Public Sub ReleaseToolTip_DropsOnlyThatTooltipsEntries()
         Dim Tip As New CustomTip
-        SharedState.TooltipTexts.Clear() : SharedState.IconHandles.Clear() : SharedState.TipWindows.Clear()
-        SharedState.TipTitles.Clear() : SharedState.WindowRegistry.Clear()
+        SharedState.TooltipHandles.Clear() : SharedState.ControlHandles.Clear() : SharedState.BalloonFlags.Clear()
+        SharedState.SoundPaths.Clear() : SharedState.CloseOnHover.Clear()
         For Each h As Integer In New Integer() {500, 600}
-            SharedState.TooltipTexts.Add(h, (h \ 10).ToString)
-            SharedState.IconHandles.Add(h \ 10, h.ToString)
-            SharedState.TipWindows.Add(True, h.ToString)
-            SharedState.TipTitles.Add("x.wav", h.ToString)
-            SharedState.WindowRegistry.Add(False, h.ToString)
+            SharedState.TooltipHandles.Add(h, (h \ 10).ToString)
+            SharedState.ControlHandles.Add(h \ 10, h.ToString)
+            SharedState.BalloonFlags.Add(True, h.ToString)
+            SharedState.SoundPaths.Add("x.wav", h.ToString)
+            SharedState.CloseOnHover.Add(False, h.ToString)
         Next
 
         Assert.False(Tip.ReleaseToolTip(500))
 
         Assert.Equal(New String() {"600"}, Tip.GetTooltips())
-        For Each List As Collection In New Collection() {SharedState.IconHandles, SharedState.TipWindows, SharedState.TipTitles, SharedState.WindowRegistry}
+        For Each List As Collection In New Collection() {SharedState.ControlHandles, SharedState.BalloonFlags, SharedState.SoundPaths, SharedState.CloseOnHover}
             Assert.False(List.Contains("500"))
             Assert.True(List.Contains("600"))
         Next
-        SharedState.TooltipTexts.Clear() : SharedState.IconHandles.Clear() : SharedState.TipWindows.Clear()
-        SharedState.TipTitles.Clear() : SharedState.WindowRegistry.Clear()
+        SharedState.TooltipHandles.Clear() : SharedState.ControlHandles.Clear() : SharedState.BalloonFlags.Clear()
+        SharedState.SoundPaths.Clear() : SharedState.CloseOnHover.Clear()
     End Sub
 
     ' The hidden strings are not decoded, so both tooltip calls stop there and raise to the caller
@@ -68,11 +68,11 @@ Public Class GardeVelTests
     <Fact>
     Public Sub TooltipCalls_StopAtTheHiddenString()
         Dim Tip As New CustomTip
-        SharedState.TooltipTexts.Clear()
+        SharedState.TooltipHandles.Clear()
         Using b As New Button
             Assert.Throws(Of NotSupportedException)(Function() Tip.CreateTooltip(b, True, "Title", "Text", Nothing, Nothing, CustomTip.ToolTipIcon.balInfo))
             Assert.Throws(Of NotSupportedException)(Function() Tip.CreateOnDemandTooltip(b, "Text", True, "Title", Nothing, Nothing, CustomTip.ToolTipIcon.balInfo, True, True, 200, Nothing, "", ""))
-            Assert.Equal(0, SharedState.TooltipTexts.Count)
+            Assert.Equal(0, SharedState.TooltipHandles.Count)
             Assert.False(Tip.ShowToolTipCentered(b, 1))
         End Using
     End Sub

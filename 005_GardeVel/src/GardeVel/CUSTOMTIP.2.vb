@@ -13,11 +13,11 @@ Partial Public Class CustomTip
 		Dim Ttc As Integer : Dim i As Short
 		' An empty collection gives Result(0 To -1), an empty array, and the loop below does not
 		' run.
-		Dim Result(0 To TooltipLib.SharedState.TooltipTexts.Count - 1) As String
+		Dim Result(0 To TooltipLib.SharedState.TooltipHandles.Count - 1) As String
 
 		Ttc = 1
-		For i = Ttc To TooltipLib.SharedState.TooltipTexts.Count
-			Result(i - 1) = CStr(TooltipLib.SharedState.TooltipTexts(i))
+		For i = Ttc To TooltipLib.SharedState.TooltipHandles.Count
+			Result(i - 1) = CStr(TooltipLib.SharedState.TooltipHandles(i))
 		Next
 
 		Return Result
@@ -31,7 +31,7 @@ Partial Public Class CustomTip
 	Public ReadOnly Property Tooltips() As Object
 		Get
 
-			Return TooltipLib.SharedState.TooltipTexts
+			Return TooltipLib.SharedState.TooltipHandles
 
 		End Get
 	End Property

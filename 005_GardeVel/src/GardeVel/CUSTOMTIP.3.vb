@@ -29,15 +29,15 @@ Partial Public Class CustomTip
 		' Errors are swallowed here; an entry that is already gone is skipped.
 		On Error Resume Next
 
-		' The text is removed by the control handle stored in IconHandles, so this runs before the
-		' IconHandles entry is removed.
-		TooltipLib.SharedState.TooltipTexts.Remove(CStr(TooltipLib.SharedState.IconHandles(hWnd.ToString)))
-		TooltipLib.SharedState.IconHandles.Remove(hWnd.ToString)
-		TooltipLib.SharedState.SoundFiles.Remove(hWnd.ToString)
+		' The text is removed by the control handle stored in ControlHandles, so this runs before the
+		' ControlHandles entry is removed.
+		TooltipLib.SharedState.TooltipHandles.Remove(CStr(TooltipLib.SharedState.ControlHandles(hWnd.ToString)))
+		TooltipLib.SharedState.ControlHandles.Remove(hWnd.ToString)
+		TooltipLib.SharedState.SpokenTexts.Remove(hWnd.ToString)
 		TooltipLib.SharedState.ImagePaths.Remove(hWnd.ToString)
-		TooltipLib.SharedState.TipTitles.Remove(hWnd.ToString)
-		TooltipLib.SharedState.TipWindows.Remove(hWnd.ToString)
-		TooltipLib.SharedState.WindowRegistry.Remove(hWnd.ToString)
+		TooltipLib.SharedState.SoundPaths.Remove(hWnd.ToString)
+		TooltipLib.SharedState.BalloonFlags.Remove(hWnd.ToString)
+		TooltipLib.SharedState.CloseOnHover.Remove(hWnd.ToString)
 		OnDemandTips.Remove(hWnd.ToString)
 
 		' When the window cannot be destroyed this line is skipped and False is returned.
@@ -99,23 +99,23 @@ Partial Public Class CustomTip
 
 		' Speech is one switch for every tooltip. The caption is kept on the tooltip itself and
 		' SetToolTip is not called, so the tip does not show on hover.
-		TooltipLib.SharedState.TipsVisible = Speech
+		TooltipLib.SharedState.SpeechOn = Speech
 		ToopTip.Tag = Caption
 
-		k2 = CType(TooltipLib.SharedState.TooltipTexts(Control.Handle.ToString), Integer)
+		k2 = CType(TooltipLib.SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
 		If Err.Number <> 0 Then
 			Err.Clear()
 		Else
 
-			TooltipLib.SharedState.TooltipTexts.Remove(Control.Handle.ToString)
+			TooltipLib.SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-			TooltipLib.SharedState.IconHandles.Remove(k2.ToString)
-			TooltipLib.SharedState.SoundFiles.Remove(k2.ToString)
+			TooltipLib.SharedState.ControlHandles.Remove(k2.ToString)
+			TooltipLib.SharedState.SpokenTexts.Remove(k2.ToString)
 			TooltipLib.SharedState.ImagePaths.Remove(k2.ToString)
-			TooltipLib.SharedState.TipWindows.Remove(k2.ToString)
-			TooltipLib.SharedState.TipTitles.Remove(k2.ToString)
-			TooltipLib.SharedState.WindowRegistry.Remove(k2.ToString)
+			TooltipLib.SharedState.BalloonFlags.Remove(k2.ToString)
+			TooltipLib.SharedState.SoundPaths.Remove(k2.ToString)
+			TooltipLib.SharedState.CloseOnHover.Remove(k2.ToString)
 
 			ReleaseToolTip(k2)
 		End If
@@ -138,7 +138,7 @@ Partial Public Class CustomTip
 
 		If Len(Trim(Title)) = 0 Then
 			Title = Codec.StringEncoder.DecodeBase64Unicode("IAA=")
-		ElseIf TooltipLib.SharedState.TipsVisible Then
+		ElseIf TooltipLib.SharedState.SpeechOn Then
 			CaptionTemp = Title & Codec.StringEncoder.DecodeBase64Unicode("LgAgAA==")
 		End If
 
@@ -173,27 +173,27 @@ Partial Public Class CustomTip
 				Call SetWindowLong(Win.Handle.ToInt32, -20, GetWindowLong(Win.Handle.ToInt32, -20) Or &H80000)
 				Call SetLayeredWindowAttributes(Win.Handle.ToInt32, 0, Opacity, &H2)
 			End If
-			TooltipLib.SharedState.TipWindows.Add(True, Win.Handle.ToString)
+			TooltipLib.SharedState.BalloonFlags.Add(True, Win.Handle.ToString)
 		Else
-			TooltipLib.SharedState.TipWindows.Add(False, Win.Handle.ToString)
+			TooltipLib.SharedState.BalloonFlags.Add(False, Win.Handle.ToString)
 		End If
 
-		TooltipLib.SharedState.TooltipTexts.Add(Win.Handle.ToInt32, Control.Handle.ToString)
-		TooltipLib.SharedState.IconHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
+		TooltipLib.SharedState.TooltipHandles.Add(Win.Handle.ToInt32, Control.Handle.ToString)
+		TooltipLib.SharedState.ControlHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
 
-		If TooltipLib.SharedState.TipsVisible Then
+		If TooltipLib.SharedState.SpeechOn Then
 			CaptionTemp = CaptionTemp & Replace(Caption, Codec.StringEncoder.DecodeBase64Unicode("DQAKAA=="), Codec.StringEncoder.DecodeBase64Unicode("IAA="))
-			TooltipLib.SharedState.SoundFiles.Add(CaptionTemp, Win.Handle.ToString)
+			TooltipLib.SharedState.SpokenTexts.Add(CaptionTemp, Win.Handle.ToString)
 		End If
 
 		TitleTemp = Trim(TitleTemp)
 
 		' The sound file goes where TooltipWindow plays it when the tip shows.
-		If Len(TitleTemp) Then TooltipLib.SharedState.TipTitles.Add(TitleTemp, Win.Handle.ToString)
-		TooltipLib.SharedState.WindowRegistry.Add(False, Win.Handle.ToString)
+		If Len(TitleTemp) Then TooltipLib.SharedState.SoundPaths.Add(TitleTemp, Win.Handle.ToString)
+		TooltipLib.SharedState.CloseOnHover.Add(False, Win.Handle.ToString)
 		OnDemandTips.Add(ToopTip, Win.Handle.ToString)
 
-		If Len(TooltipLib.SharedState.PendingText) Or TooltipLib.SharedState.TipsVisible Or Len(ImagePath) Or Len(TitleTemp) Then
+		If Len(TooltipLib.SharedState.SoundFile) Or TooltipLib.SharedState.SpeechOn Or Len(ImagePath) Or Len(TitleTemp) Then
 			Dim Elements As New WindowHooks.TooltipWindow(Win.Handle)
 		End If
 
@@ -214,12 +214,12 @@ Partial Public Class CustomTip
 
 		' The control's tooltip handle, as CreateOnDemandTooltip recorded it. Without one there is
 		' nothing to show.
-		k2 = CStr(TooltipLib.SharedState.TooltipTexts(Control.Handle.ToString))
+		k2 = CStr(TooltipLib.SharedState.TooltipHandles(Control.Handle.ToString))
 		If Err.Number <> 0 Then Return False
 
 		' A True entry makes TooltipWindow tear the tip down on &H84, when the pointer is over it.
-		TooltipLib.SharedState.WindowRegistry.Remove(k2)
-		TooltipLib.SharedState.WindowRegistry.Add(Modal = 0, k2)
+		TooltipLib.SharedState.CloseOnHover.Remove(k2)
+		TooltipLib.SharedState.CloseOnHover.Add(Modal = 0, k2)
 
 		ToopTip = CType(OnDemandTips(k2), ToolTip)
 		ToopTip.Show(CStr(ToopTip.Tag), Control, Control.Width \ 2, Control.Height \ 2)
@@ -234,12 +234,12 @@ Partial Public Class CustomTip
 	Public Property Voice() As Integer
 		Get
 
-			Return TooltipLib.SharedState.SoundId
+			Return TooltipLib.SharedState.VoiceIndex
 
 		End Get
 		Set(ByVal Value As Integer)
 
-			TooltipLib.SharedState.SoundId = Value
+			TooltipLib.SharedState.VoiceIndex = Value
 
 		End Set
 	End Property

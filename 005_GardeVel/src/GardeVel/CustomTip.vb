@@ -74,7 +74,7 @@ Partial Public Class CustomTip
         ' Looks up an earlier tooltip for this control, keyed by the control's handle string. If
         ' the lookup fails, Err is set and the branch below treats the control as having no
         ' earlier tooltip.
-        k2 = CType(SharedState.TooltipTexts(Control.Handle.ToString), Integer)
+        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         ' Clearing Err here keeps a failed lookup from being seen by later Err checks.
         If Err.Number <> 0 Then
@@ -83,14 +83,14 @@ Partial Public Class CustomTip
             ' An earlier tooltip exists. Its entry keyed by the control is removed, then every
             ' entry keyed by the old tooltip handle, so the control ends up linked to exactly one
             ' tooltip.
-            SharedState.TooltipTexts.Remove(Control.Handle.ToString)
+            SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.IconHandles.Remove(k2.ToString)
-            SharedState.SoundFiles.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(k2.ToString)
+            SharedState.SpokenTexts.Remove(k2.ToString)
             SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.TipWindows.Remove(k2.ToString)
-            SharedState.TipTitles.Remove(k2.ToString)
-            SharedState.WindowRegistry.Remove(k2.ToString)
+            SharedState.BalloonFlags.Remove(k2.ToString)
+            SharedState.SoundPaths.Remove(k2.ToString)
+            SharedState.CloseOnHover.Remove(k2.ToString)
 
             ' The old window is released only after its entries are gone from every list.
             ReleaseToolTip(k2)
@@ -124,8 +124,8 @@ Partial Public Class CustomTip
         ' sent.
         If Len(Trim(Title)) = 0 Then
             Title = StringEncoder.DecodeBase64Unicode("IAA=")
-        ElseIf SharedState.TipsVisible Then
-            ' CaptionTemp is built only when TipsVisible is set and the title is not blank.
+        ElseIf SharedState.SpeechOn Then
+            ' CaptionTemp is built only when SpeechOn is set and the title is not blank.
             ' Otherwise it stays Nothing.
             CaptionTemp = Title & StringEncoder.DecodeBase64Unicode("LgAgAA==")
         End If
@@ -169,34 +169,34 @@ Partial Public Class CustomTip
                 Call SetLayeredWindowAttributes(Win.Handle.ToInt32, 0, Opacity, &H2)
             End If
             ' Records for each tooltip handle whether it is a balloon (True) or plain (False).
-            SharedState.TipWindows.Add(True, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(True, Win.Handle.ToString)
         Else
-            SharedState.TipWindows.Add(False, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(False, Win.Handle.ToString)
         End If
 
         ' This is a two-way link: the control handle string maps to the tooltip handle here, and
-        ' the tooltip handle string maps to the control handle in IconHandles. The lookup at the
+        ' the tooltip handle string maps to the control handle in ControlHandles. The lookup at the
         ' top of the next call for this control reads the first one.
-        SharedState.TooltipTexts.Add(Win.Handle.ToInt32, Control.Handle.ToString)
-        SharedState.IconHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
+        SharedState.TooltipHandles.Add(Win.Handle.ToInt32, Control.Handle.ToString)
+        SharedState.ControlHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
 
-        If SharedState.TipsVisible Then
+        If SharedState.SpeechOn Then
             ' VB's & treats a Nothing CaptionTemp as empty, so with a blank title only the caption
             ' is stored. Before storing, one fixed string in the caption is replaced by another.
             CaptionTemp = CaptionTemp & Replace(Caption, StringEncoder.DecodeBase64Unicode("DQAKAA=="), StringEncoder.DecodeBase64Unicode("IAA="))
-            SharedState.SoundFiles.Add(CaptionTemp, Win.Handle.ToString)
+            SharedState.SpokenTexts.Add(CaptionTemp, Win.Handle.ToString)
         End If
 
         TitleTemp = Trim(TitleTemp)
 
         ' TitleTemp is trimmed first, so a whitespace-only value adds no entry.
-        If Len(TitleTemp) Then SharedState.TipTitles.Add(TitleTemp, Win.Handle.ToString)
-        ' Every new tooltip gets a False entry in WindowRegistry, whatever its style.
-        SharedState.WindowRegistry.Add(False, Win.Handle.ToString)
+        If Len(TitleTemp) Then SharedState.SoundPaths.Add(TitleTemp, Win.Handle.ToString)
+        ' Every new tooltip gets a False entry in CloseOnHover, whatever its style.
+        SharedState.CloseOnHover.Add(False, Win.Handle.ToString)
 
         ' A TooltipWindow is attached only when there is pending text, stored caption text, an
         ' image or an extra title. The object is not stored or returned here.
-        If Len(SharedState.PendingText) Or SharedState.TipsVisible Or Len(ImagePath) Or Len(TitleTemp) Then
+        If Len(SharedState.SoundFile) Or SharedState.SpeechOn Or Len(ImagePath) Or Len(TitleTemp) Then
             Dim Elements As New TooltipWindow(Win.Handle)
         End If
 
@@ -268,20 +268,20 @@ Partial Public Class CustomTip
 
         ' The control's earlier tooltip, if any, is removed from every list and released before
         ' the new one is recorded.
-        k2 = CType(SharedState.TooltipTexts(Control.Handle.ToString), Integer)
+        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         If Err.Number <> 0 Then
             Err.Clear()
         Else
 
-            SharedState.TooltipTexts.Remove(Control.Handle.ToString)
+            SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.IconHandles.Remove(k2.ToString)
-            SharedState.SoundFiles.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(k2.ToString)
+            SharedState.SpokenTexts.Remove(k2.ToString)
             SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.TipWindows.Remove(k2.ToString)
-            SharedState.TipTitles.Remove(k2.ToString)
-            SharedState.WindowRegistry.Remove(k2.ToString)
+            SharedState.BalloonFlags.Remove(k2.ToString)
+            SharedState.SoundPaths.Remove(k2.ToString)
+            SharedState.CloseOnHover.Remove(k2.ToString)
 
             ReleaseToolTip(k2)
         End If
@@ -303,7 +303,7 @@ Partial Public Class CustomTip
 
         If Len(Trim(Title)) = 0 Then
             Title = StringEncoder.DecodeBase64Unicode("IAA=")
-        ElseIf SharedState.TipsVisible Then
+        ElseIf SharedState.SpeechOn Then
             CaptionTemp = Title & StringEncoder.DecodeBase64Unicode("LgAgAA==")
         End If
 
@@ -338,26 +338,26 @@ Partial Public Class CustomTip
                 Call SetWindowLong(Win.Handle.ToInt32, -20, GetWindowLong(Win.Handle.ToInt32, -20) Or &H80000)
                 Call SetLayeredWindowAttributes(Win.Handle.ToInt32, 0, Opacity, &H2)
             End If
-            SharedState.TipWindows.Add(True, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(True, Win.Handle.ToString)
         Else
-            SharedState.TipWindows.Add(False, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(False, Win.Handle.ToString)
         End If
 
-        SharedState.TooltipTexts.Add(Win.Handle.ToInt32, Control.Handle.ToString)
-        SharedState.IconHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
+        SharedState.TooltipHandles.Add(Win.Handle.ToInt32, Control.Handle.ToString)
+        SharedState.ControlHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
 
-        If SharedState.TipsVisible Then
+        If SharedState.SpeechOn Then
             CaptionTemp = CaptionTemp & Replace(Caption, StringEncoder.DecodeBase64Unicode("DQAKAA=="), StringEncoder.DecodeBase64Unicode("IAA="))
-            SharedState.SoundFiles.Add(CaptionTemp, Win.Handle.ToString)
+            SharedState.SpokenTexts.Add(CaptionTemp, Win.Handle.ToString)
         End If
 
         TitleTemp = Trim(TitleTemp)
 
-        If Len(TitleTemp) Then SharedState.TipTitles.Add(TitleTemp, Win.Handle.ToString)
+        If Len(TitleTemp) Then SharedState.SoundPaths.Add(TitleTemp, Win.Handle.ToString)
 
-        SharedState.WindowRegistry.Add(False, Win.Handle.ToString)
+        SharedState.CloseOnHover.Add(False, Win.Handle.ToString)
 
-        If Len(SharedState.PendingText) Or SharedState.TipsVisible Or Len(ImagePath) Or Len(TitleTemp) Then
+        If Len(SharedState.SoundFile) Or SharedState.SpeechOn Or Len(ImagePath) Or Len(TitleTemp) Then
             Dim Elements As New TooltipWindow(Win.Handle)
         End If
 
@@ -425,20 +425,20 @@ Partial Public Class CustomTip
 
         ' The control's earlier tooltip, if any, is removed from every list and released before
         ' the new one is recorded.
-        k2 = CType(SharedState.TooltipTexts(Control.Handle.ToString), Integer)
+        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         If Err.Number <> 0 Then
             Err.Clear()
         Else
 
-            SharedState.TooltipTexts.Remove(Control.Handle.ToString)
+            SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.IconHandles.Remove(k2.ToString)
-            SharedState.SoundFiles.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(k2.ToString)
+            SharedState.SpokenTexts.Remove(k2.ToString)
             SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.TipWindows.Remove(k2.ToString)
-            SharedState.TipTitles.Remove(k2.ToString)
-            SharedState.WindowRegistry.Remove(k2.ToString)
+            SharedState.BalloonFlags.Remove(k2.ToString)
+            SharedState.SoundPaths.Remove(k2.ToString)
+            SharedState.CloseOnHover.Remove(k2.ToString)
 
             ReleaseToolTip(k2)
         End If
@@ -460,7 +460,7 @@ Partial Public Class CustomTip
 
         If Len(Trim(Title)) = 0 Then
             Title = StringEncoder.DecodeBase64Unicode("IAA=")
-        ElseIf SharedState.TipsVisible Then
+        ElseIf SharedState.SpeechOn Then
             CaptionTemp = Title & StringEncoder.DecodeBase64Unicode("LgAgAA==")
         End If
 
@@ -495,27 +495,27 @@ Partial Public Class CustomTip
                 Call SetWindowLong(Win.Handle.ToInt32, -20, GetWindowLong(Win.Handle.ToInt32, -20) Or &H80000)
                 Call SetLayeredWindowAttributes(Win.Handle.ToInt32, 0, Opacity, &H2)
             End If
-            SharedState.TipWindows.Add(True, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(True, Win.Handle.ToString)
         Else
-            SharedState.TipWindows.Add(False, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(False, Win.Handle.ToString)
         End If
 
-        SharedState.TooltipTexts.Add(Win.Handle.ToInt32, Control.Handle.ToString)
-        SharedState.IconHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
+        SharedState.TooltipHandles.Add(Win.Handle.ToInt32, Control.Handle.ToString)
+        SharedState.ControlHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
 
-        If SharedState.TipsVisible Then
+        If SharedState.SpeechOn Then
             CaptionTemp = CaptionTemp & Replace(Caption, StringEncoder.DecodeBase64Unicode("DQAKAA=="), StringEncoder.DecodeBase64Unicode("IAA="))
-            SharedState.SoundFiles.Add(CaptionTemp, Win.Handle.ToString)
+            SharedState.SpokenTexts.Add(CaptionTemp, Win.Handle.ToString)
         End If
 
         TitleTemp = Trim(TitleTemp)
 
-        If Len(TitleTemp) Then SharedState.TipTitles.Add(TitleTemp, Win.Handle.ToString)
+        If Len(TitleTemp) Then SharedState.SoundPaths.Add(TitleTemp, Win.Handle.ToString)
 
-        SharedState.WindowRegistry.Add(False, Win.Handle.ToString)
+        SharedState.CloseOnHover.Add(False, Win.Handle.ToString)
 
-        If Len(SharedState.PendingText) Or _
-            SharedState.TipsVisible Or _
+        If Len(SharedState.SoundFile) Or _
+            SharedState.SpeechOn Or _
             Len(ImagePath) Or _
             Len(TitleTemp) Then
             Dim Elements As New TooltipWindow(Win.Handle)
@@ -587,20 +587,20 @@ Partial Public Class CustomTip
 
         ' The control's earlier tooltip, if any, is removed from every list and released before
         ' the new one is recorded.
-        k2 = CType(SharedState.TooltipTexts(Control.Handle.ToString), Integer)
+        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         If Err.Number <> 0 Then
             Err.Clear()
         Else
 
-            SharedState.TooltipTexts.Remove(Control.Handle.ToString)
+            SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.IconHandles.Remove(k2.ToString)
-            SharedState.SoundFiles.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(k2.ToString)
+            SharedState.SpokenTexts.Remove(k2.ToString)
             SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.TipWindows.Remove(k2.ToString)
-            SharedState.TipTitles.Remove(k2.ToString)
-            SharedState.WindowRegistry.Remove(k2.ToString)
+            SharedState.BalloonFlags.Remove(k2.ToString)
+            SharedState.SoundPaths.Remove(k2.ToString)
+            SharedState.CloseOnHover.Remove(k2.ToString)
 
             ReleaseToolTip(k2)
         End If
@@ -624,7 +624,7 @@ Partial Public Class CustomTip
 
         If Len(Trim(Title)) = 0 Then
             Title = StringEncoder.DecodeBase64Unicode("IAA=")
-        ElseIf SharedState.TipsVisible Then
+        ElseIf SharedState.SpeechOn Then
             CaptionTemp = Title & StringEncoder.DecodeBase64Unicode("LgAgAA==")
         End If
 
@@ -659,30 +659,30 @@ Partial Public Class CustomTip
                 Call SetWindowLong(Win.Handle.ToInt32, -20, GetWindowLong(Win.Handle.ToInt32, -20) Or &H80000)
                 Call SetLayeredWindowAttributes(Win.Handle.ToInt32, 0, Opacity, &H2)
             End If
-            SharedState.TipWindows.Add(True, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(True, Win.Handle.ToString)
         Else
-            SharedState.TipWindows.Add(False, Win.Handle.ToString)
+            SharedState.BalloonFlags.Add(False, Win.Handle.ToString)
         End If
 
-        SharedState.TooltipTexts.Add(Win.Handle.ToInt32, Control.Handle.ToString)
-        SharedState.IconHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
+        SharedState.TooltipHandles.Add(Win.Handle.ToInt32, Control.Handle.ToString)
+        SharedState.ControlHandles.Add(Control.Handle.ToInt32, Win.Handle.ToString)
 
-        If SharedState.TipsVisible Then
+        If SharedState.SpeechOn Then
             CaptionTemp = CaptionTemp & Replace(Caption, StringEncoder.DecodeBase64Unicode("DQAKAA=="), StringEncoder.DecodeBase64Unicode("IAA="))
-            SharedState.SoundFiles.Add(CaptionTemp, Win.Handle.ToString)
+            SharedState.SpokenTexts.Add(CaptionTemp, Win.Handle.ToString)
         End If
 
         TitleTemp = Trim(TitleTemp)
 
-        If Len(TitleTemp) Then SharedState.TipTitles.Add(TitleTemp, Win.Handle.ToString)
+        If Len(TitleTemp) Then SharedState.SoundPaths.Add(TitleTemp, Win.Handle.ToString)
 
-        SharedState.WindowRegistry.Add(False, Win.Handle.ToString)
+        SharedState.CloseOnHover.Add(False, Win.Handle.ToString)
 
-        If Len(SharedState.PendingText) Or SharedState.TipsVisible Or Len(ImagePath) Or Len(TitleTemp) Then
+        If Len(SharedState.SoundFile) Or SharedState.SpeechOn Or Len(ImagePath) Or Len(TitleTemp) Then
             Dim Elements As New TooltipWindow(Win.Handle)
         End If
 
-        ' The returned Int32 is the key the next call for this control finds through TooltipTexts.
+        ' The returned Int32 is the key the next call for this control finds through TooltipHandles.
         Return Win.Handle.ToInt32
 
     End Function

@@ -9,18 +9,18 @@ Namespace TooltipLib
 	''' </summary>
 	Module SharedState
 
-	Public PendingText As String
-	Public TipsVisible As Boolean
-	Public SoundId As Integer
+	Public SoundFile As String
+	Public SpeechOn As Boolean
+	Public VoiceIndex As Integer
 
 
-		Public TooltipTexts As New Collection
-		Public SoundFiles As New Collection
+		Public TooltipHandles As New Collection
+		Public SpokenTexts As New Collection
 		Public ImagePaths As New Collection
-		Public IconHandles As New Collection
-		Public TipTitles As New Collection
-		Public TipWindows As New Collection
-		Public WindowRegistry As New Collection
+		Public ControlHandles As New Collection
+		Public SoundPaths As New Collection
+		Public BalloonFlags As New Collection
+		Public CloseOnHover As New Collection
 
 		Public PopupShown As Boolean
 		Public ImageDrawn As Boolean

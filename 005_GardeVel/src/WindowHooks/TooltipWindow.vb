@@ -43,18 +43,18 @@ Partial Friend Class TooltipWindow
 	Protected Overrides Sub WndProc(ByRef m As Message)
 		On Error Resume Next
 
-		If CBool(TooltipLib.SharedState.WindowRegistry(m.HWnd.ToString)) Then
+		If CBool(TooltipLib.SharedState.CloseOnHover(m.HWnd.ToString)) Then
 			If m.Msg = &H84 Then
-				If CBool(TooltipLib.SharedState.WindowRegistry(m.HWnd.ToString)) Then
-					' The text is removed by the key stored in IconHandles, so this must run
-					' before the IconHandles entry is removed.
-					TooltipLib.SharedState.TooltipTexts.Remove(CStr(TooltipLib.SharedState.IconHandles(m.HWnd.ToString)))
-					TooltipLib.SharedState.IconHandles.Remove(m.HWnd.ToString)
-					TooltipLib.SharedState.SoundFiles.Remove(m.HWnd.ToString)
+				If CBool(TooltipLib.SharedState.CloseOnHover(m.HWnd.ToString)) Then
+					' The text is removed by the key stored in ControlHandles, so this must run
+					' before the ControlHandles entry is removed.
+					TooltipLib.SharedState.TooltipHandles.Remove(CStr(TooltipLib.SharedState.ControlHandles(m.HWnd.ToString)))
+					TooltipLib.SharedState.ControlHandles.Remove(m.HWnd.ToString)
+					TooltipLib.SharedState.SpokenTexts.Remove(m.HWnd.ToString)
 					TooltipLib.SharedState.ImagePaths.Remove(m.HWnd.ToString)
-					TooltipLib.SharedState.TipTitles.Remove(m.HWnd.ToString)
-					TooltipLib.SharedState.TipWindows.Remove(m.HWnd.ToString)
-					TooltipLib.SharedState.WindowRegistry.Remove(m.HWnd.ToString)
+					TooltipLib.SharedState.SoundPaths.Remove(m.HWnd.ToString)
+					TooltipLib.SharedState.BalloonFlags.Remove(m.HWnd.ToString)
+					TooltipLib.SharedState.CloseOnHover.Remove(m.HWnd.ToString)
 					' All per-handle entries are dropped before the window is destroyed. Exit Sub
 					' then skips the base procedure for the destroyed window.
 					Call DestroyWindow(m.HWnd.ToInt32)
@@ -70,14 +70,14 @@ Partial Friend Class TooltipWindow
 					If Len(sIcon) Then
 						Icon = TooltipLib.SharedState.LoadImageA(0, sIcon, TooltipLib.SharedState.SoundAsync, TooltipLib.SharedState.IconSize, TooltipLib.SharedState.IconSize, &H10)
 						If (Icon) Then
-							If (TooltipLib.SharedState.TipWindows(m.HWnd.ToString)) Then
+							If (TooltipLib.SharedState.BalloonFlags(m.HWnd.ToString)) Then
 								Call GetWindowRect(m.HWnd.ToInt32, pointTT)
 								ix.X = pointTT.Left : ix.Y = pointTT.Top
 								hd = ClientToScreen(m.HWnd.ToInt32, ix)
 								sx = ix.X : sy = ix.Y
-								Call GetWindowRect(TooltipLib.SharedState.IconHandles(m.HWnd.ToString), pointTT)
+								Call GetWindowRect(TooltipLib.SharedState.ControlHandles(m.HWnd.ToString), pointTT)
 								ix.X = pointTT.Left : ix.Y = pointTT.Top
-								hd = ClientToScreen(TooltipLib.SharedState.IconHandles(m.HWnd.ToString), ix)
+								hd = ClientToScreen(TooltipLib.SharedState.ControlHandles(m.HWnd.ToString), ix)
 								Dim ix2Height As Integer
 								Dim iyHeight As Integer
 								ix2Height = ix.X : iyHeight = ix.Y
@@ -100,27 +100,27 @@ Partial Friend Class TooltipWindow
 			' sound...
 			Dim sSound As String
 
-			sSound = TooltipLib.SharedState.TipTitles(m.HWnd.ToString)
-			If Len(TooltipLib.SharedState.PendingText) Or TooltipLib.SharedState.TipsVisible Or Len(sSound) Then
+			sSound = TooltipLib.SharedState.SoundPaths(m.HWnd.ToString)
+			If Len(TooltipLib.SharedState.SoundFile) Or TooltipLib.SharedState.SpeechOn Or Len(sSound) Then
 				If m.Msg = &H14 Then
 					' PopupShown makes sound or speech happen once per showing; message 1031
 					' resets it.
 					If TooltipLib.SharedState.PopupShown = False Then
 						If Len(sSound) Then
-							If Len(TooltipLib.SharedState.PendingText) Then
-								' PendingText plays first with mode 0, then the TipTitles entry
+							If Len(TooltipLib.SharedState.SoundFile) Then
+								' SoundFile plays first with mode 0, then the SoundPaths entry
 								' with mode 1.
-								Call TooltipLib.SharedState.PlayFile(TooltipLib.SharedState.PendingText, 0)
+								Call TooltipLib.SharedState.PlayFile(TooltipLib.SharedState.SoundFile, 0)
 							End If
 							Call TooltipLib.SharedState.PlayFile(sSound, 1)
 						Else
-							If Len(TooltipLib.SharedState.PendingText) Then
-								Call TooltipLib.SharedState.PlayFile(TooltipLib.SharedState.PendingText, 1)
+							If Len(TooltipLib.SharedState.SoundFile) Then
+								Call TooltipLib.SharedState.PlayFile(TooltipLib.SharedState.SoundFile, 1)
 							End If
-							If TooltipLib.SharedState.TipsVisible Then
-								' Speaks this handle's SoundFiles entry using SoundId as the voice
+							If TooltipLib.SharedState.SpeechOn Then
+								' Speaks this handle's SpokenTexts entry using VoiceIndex as the voice
 								' index.
-								Call TooltipLib.SharedState.SpeakText(TooltipLib.SharedState.SoundFiles(m.HWnd.ToString), TooltipLib.SharedState.SoundId)
+								Call TooltipLib.SharedState.SpeakText(TooltipLib.SharedState.SpokenTexts(m.HWnd.ToString), TooltipLib.SharedState.VoiceIndex)
 							End If
 						End If
 						TooltipLib.SharedState.PopupShown = True
