@@ -38,9 +38,8 @@ namespace DemoRelease
 				Module1.BalloonOCX1.CreateTooltip(Check1, true, "Check box", "Tooltips work on" + "\r\n" + "any form", null, null, GardeVel.CustomTip.ToolTipIcon.balWarning);
 				Module1.BalloonOCX1.CreateTooltip(Command1, false, "", "Closes this form", null, null, GardeVel.CustomTip.ToolTipIcon.balNone);
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 		}

@@ -23,9 +23,8 @@ namespace DemoRelease
 				for (int i = 0; i < Conversions.ToInteger(Interaction.CallByName(voices, "Count", CallType.Get)); i++)
 					cboVoice.Items.Add(Interaction.CallByName(Interaction.CallByName(voices, Codec.StringEncoder.DecodeBase64Unicode("SQB0AGUAbQA="), CallType.Get, i), "GetDescription", CallType.Method));
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 		}
@@ -38,9 +37,8 @@ namespace DemoRelease
 				foreach (Control ctrl in new Control[] { Command1, TextBox1, Combo1, List8, Picture1, HScroll1, VScroll1, Check1, Option1, Label7, LinkLabel1 })
 					Module1.BalloonOCX1.CreateTooltip(ctrl, optBalloon.Checked, txtTitle.Text, txtText.Text, picBackColor.BackColor, picForeColor.BackColor, (GardeVel.CustomTip.ToolTipIcon)Interaction.IIf(optInfo.Checked, GardeVel.CustomTip.ToolTipIcon.balInfo, Interaction.IIf(optWarn.Checked, GardeVel.CustomTip.ToolTipIcon.balWarning, GardeVel.CustomTip.ToolTipIcon.balError)), (int)Conversion.Val(txtVisible.Text), (int)Conversion.Val(txtDelay.Text), (int)Conversion.Val(txtReshow.Text));
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 		}
@@ -53,9 +51,8 @@ namespace DemoRelease
 				foreach (object handle in Module1.BalloonOCX1.GetTooltips())
 					Module1.BalloonOCX1.ReleaseToolTip(Conversions.ToInteger(handle));
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 		}

@@ -629,9 +629,8 @@ namespace DemoRelease
 			string file = Module1.AppPath + "balloons.pdf";
 			System.Diagnostics.Process.Start(file);
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 		}
@@ -690,9 +689,8 @@ namespace DemoRelease
 
 			shown = Module1.BalloonOCX1.ShowToolTipCentered(txtTitle, 1);
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 
@@ -725,9 +723,8 @@ namespace DemoRelease
 
 			shown = Module1.BalloonOCX1.ShowToolTipCentered(txtOpacity, 1);
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Loaded = true;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
@@ -753,9 +750,8 @@ namespace DemoRelease
 
 			shown = Module1.BalloonOCX1.ShowToolTipCentered(txtTitle, 0);
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 
@@ -782,9 +778,8 @@ namespace DemoRelease
 					txtVisible.Text = "1000";
 				}
 			}
-			catch (Exception exc)
+			catch (Exception ex)
 			{
-				System.Exception ex = exc;
 				Interaction.MsgBox(ex.Message, 0, null);
 			}
 		}
