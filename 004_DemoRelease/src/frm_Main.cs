@@ -684,7 +684,7 @@ namespace DemoRelease
 
 			try
 			{
-			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtTitle, "Please enter a" + "\r\n" + "tooltip title here", Conversions.ToBoolean(Interaction.IIf(optBalloon.Checked, true, false)), "Title Field", picBackColor.BackColor, picForeColor.BackColor, (GardeVel.CustomTip.ToolTipIcon)Interaction.IIf(optInfo.Checked, GardeVel.CustomTip.ToolTipIcon.balInfo, Interaction.IIf(optWarn.Checked, GardeVel.CustomTip.ToolTipIcon.balWarning, GardeVel.CustomTip.ToolTipIcon.balError)), chkShadow.Checked, true, Conversions.ToByte(txtOpacity.Text), Module1.MyFont, Module1.AppPath + "help.ico", Module1.AppPath + "enter.wav");
+			R = Module1.BalloonOCX1.CreateOnDemandTooltip(txtTitle, "Please enter a" + "\r\n" + "tooltip title here", optBalloon.Checked, "Title Field", picBackColor.BackColor, picForeColor.BackColor, (GardeVel.CustomTip.ToolTipIcon)Interaction.IIf(optInfo.Checked, GardeVel.CustomTip.ToolTipIcon.balInfo, Interaction.IIf(optWarn.Checked, GardeVel.CustomTip.ToolTipIcon.balWarning, GardeVel.CustomTip.ToolTipIcon.balError)), chkShadow.Checked, true, Conversions.ToByte(txtOpacity.Text), Module1.MyFont, Module1.AppPath + "help.ico", Module1.AppPath + "enter.wav");
 
 
 			shown = Module1.BalloonOCX1.ShowToolTipCentered(txtTitle, 1);
