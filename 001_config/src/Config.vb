@@ -87,7 +87,7 @@ Public Class Config
             If Linhas.Length <> 0 Then
                 ' The in-memory rows are written without rereading the file, so this
                 ' overwrites any change another instance saved after this one last loaded.
-                Linhas(0).Item("Value") = CType(pstrValueConfig, Object)
+                Linhas(0).Item("Value") = pstrValueConfig
 
                 '/// Atualiza o dataset
                 _dsConfig.WriteXml(_strArquivo)
