@@ -165,7 +165,7 @@ Partial Public Class CustomTip
 		End If
 
 		If Not (ToolTipFont Is Nothing) Then
-			SendMessageA(Win.Handle.ToInt32, 48, ToolTipFont.ToHfont.ToInt32, CStr(1))
+			SendMessageA(Win.Handle.ToInt32, 48, ToolTipFont.ToHfont.ToInt32, "1")
 		End If
 
 		If Balloon Then
