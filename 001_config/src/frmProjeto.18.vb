@@ -248,8 +248,8 @@ Partial Public Class frmProjeto
                     txtBx.Text = "2"
                 End If
 
-                ' CInt already rounds the text to a whole number before Math.Round sees it.
-                txtBx.Text = Math.Round(CDec(CInt(txtBx.Text)))
+                ' CInt rounds the text to a whole number.
+                txtBx.Text = CInt(txtBx.Text)
 
                 ' These models take only even times. "7" becomes 6, "1" becomes 2, and anything
                 ' above 510 becomes 510.

@@ -23,7 +23,7 @@ Partial Public Class frmProjeto
                 If vtxtBxAtu.Text = "" OrElse CDbl(vtxtBxAtu.Text) < 2 Then vtxtBxAtu.Text = "2"
 
                     ' CInt rounds halves to even, e.g. 6.5 gives 6 and 7.5 gives 8.
-                    vtxtBxAtu.Text = Math.Round(CInt(vtxtBxAtu.Text))
+                    vtxtBxAtu.Text = CInt(vtxtBxAtu.Text)
 
 
                 ' Rounding to even comes before the 510 cap. For example, 7 becomes 6.
