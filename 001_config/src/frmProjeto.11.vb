@@ -110,9 +110,9 @@ Partial Public Class frmProjeto
                 End If
             End If
 
-            ' Register QTDECARACTERLINHA_D is also rebuilt in full by fcEnviarAlimentacao from the
+            ' Register 15 is also rebuilt in full by fcEnviarAlimentacao from the
             ' same check boxes, so whichever method runs last decides its value.
-            If Not EnviaDados.fcEnviarDadosConfig("e", QTDECARACTERLINHA_D, 0, intByteDados) Then
+            If Not EnviaDados.fcEnviarDadosConfig("e", 15, 0, intByteDados) Then
                 Return False
             End If
 
@@ -580,7 +580,7 @@ Partial Public Class frmProjeto
                     End If
                 End If
 
-                If Not EnviaDados.fcEnviarDadosConfig("e", QTDECARACTERLINHA_D, 0, intByteDados) Then
+                If Not EnviaDados.fcEnviarDadosConfig("e", 15, 0, intByteDados) Then
                     Return False
                 End If
 

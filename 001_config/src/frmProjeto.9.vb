@@ -536,8 +536,8 @@ Partial Public Class frmProjeto
                     AnunciadorTemp.Delay485 = EnviaDados.BytesRx(1) * 2.5
                 End If
 
-                ' The Modbus address is read from the location given by QTDECARACTERLINHA_C.
-                If EnviaDados.fcEnviarDadosConfig("l"c, QTDECARACTERLINHA_C, 0, 0) = False Then Return False
+                ' The Modbus address is read from address 13.
+                If EnviaDados.fcEnviarDadosConfig("l"c, 13, 0, 0) = False Then Return False
                 AnunciadorTemp.EnderecoModbus = EnviaDados.BytesRx(1)
 
                 If EnviaDados.fcEnviarDadosConfig("l"c, 14, 0, 0) = False Then Return False
@@ -674,7 +674,7 @@ Partial Public Class frmProjeto
 
 
             'LE os parametros Modo de operacao
-            If EnviaDados.fcEnviarDadosConfig("l"c, QTDECARACTERLINHA_D, 0, 0) = False Then Return False
+            If EnviaDados.fcEnviarDadosConfig("l"c, 15, 0, 0) = False Then Return False
             ' Keyboard window flags are not read on ME3011e.
             If AnunciadorTemp.Modelo <> "ME3011e" Then
                 If (EnviaDados.BytesRx(1) And &H1) = &H1 Then
@@ -722,7 +722,7 @@ Partial Public Class frmProjeto
                 End If
             End If
 
-            ' BytesRx(1) still holds the byte from the QTDECARACTERLINHA_D read. Bit 3 becomes
+            ' BytesRx(1) still holds the byte read from address 15. Bit 3 becomes
             ' MestreSincLeds only on c and d models; b and e leave the field as created.
             If AnunciadorTemp.Modelo = "ME3011c" Or AnunciadorTemp.Modelo = "ME3011c+" Or AnunciadorTemp.Modelo = "ME3011cr" Or AnunciadorTemp.Modelo = "ME3011d" Or AnunciadorTemp.Modelo = "ME3011d+" Or AnunciadorTemp.Modelo = "ME3011dr" Then
                 If (EnviaDados.BytesRx(1) And &H8) = &H8 Then
