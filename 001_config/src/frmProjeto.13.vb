@@ -181,7 +181,7 @@ Partial Public Class frmProjeto
                             ' Tags are cut to the length each model can show: 10 for b and e, 13
                             ' for c, 15 for d.
                             If vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011b" Then
-                                strTag = Mid(strTag, 1, 10)
+                                strTag = Mid(strTag, 1, QTDECARACTERLINHA_B)
                             ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c" Or _
                             vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c+" Or _
                             vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Then
@@ -191,7 +191,7 @@ Partial Public Class frmProjeto
                             vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr" Then
                                 strTag = Mid(strTag, 1, QTDECARACTERLINHA_D)
                             ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011e" Then
-                                strTag = Mid(strTag, 1, 10)
+                                strTag = Mid(strTag, 1, QTDECARACTERLINHA_E)
                             End If
 
                             strDescricao = IIf(rngPontos.Cells(r, 3).Value = Nothing, "", rngPontos.Cells(r, 3).Value)

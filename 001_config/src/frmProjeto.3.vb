@@ -103,7 +103,7 @@ Partial Public Class frmProjeto
                 ' Zero-based grid of FormacaoH columns by FormacaoV rows. Example: H = 4 and V = 2
                 ' gives bounds (3, 1).
                 ReDim vetOrdemAn(vetAnunciadoresAberto(intAnunciadorAtual).FormacaoH - 1, vetAnunciadoresAberto(intAnunciadorAtual).FormacaoV - 1)
-                txtBxTagPonto.MaxLength = 10
+                txtBxTagPonto.MaxLength = QTDECARACTERLINHA_B
                 With pnBordaAnunciador
                     .BackColor = Silver
                     .Curvature = 5
@@ -186,7 +186,7 @@ Partial Public Class frmProjeto
 
             ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011e" Then
                 ReDim vetOrdemAn(vetAnunciadoresAberto(intAnunciadorAtual).FormacaoH - 1, vetAnunciadoresAberto(intAnunciadorAtual).FormacaoV - 1)
-                txtBxTagPonto.MaxLength = 10
+                txtBxTagPonto.MaxLength = QTDECARACTERLINHA_E
                 With pnBordaAnunciador
                     .BackColor = Color.FromArgb(225, 225, 215)
                     .Curvature = 8

@@ -75,13 +75,13 @@ Partial Public Class frmProjeto
                 ' family. Mid$ returns shorter tags whole. For a model not listed here, Tag is
                 ' left unset.
                 If vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011b" Then
-                    dr(0).Tag = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, 10)
+                    dr(0).Tag = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_B)
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011c+" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011cr" Then
                     dr(0).Tag = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_C)
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011d+" Or vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011dr" Then
                     dr(0).Tag = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_D)
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011e" Then
-                    dr(0).Tag = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, 10)
+                    dr(0).Tag = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_E)
                 End If
                 dr(0).Descricao = PontosAberto(intAnunciadorAtual, intPonto).Descricao
                 ' Cor is stored as the numeric code in text form. fcReconhecerCores then swaps it
@@ -141,7 +141,7 @@ Partial Public Class frmProjeto
                     ' limits are 30 characters for b, 26 for the c family, 60 for the d family and
                     ' 20 for e.
                     If xml.obterConfig("ShowTag") Then
-                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, 10)
+                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_B)
                     Else
                         vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Descricao, 1, 30)
                     End If
@@ -159,7 +159,7 @@ Partial Public Class frmProjeto
                     End If
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011e" Then
                     If xml.obterConfig("ShowTag") Then
-                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, 10)
+                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_E)
                     Else
                         vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Descricao, 1, 20)
                     End If
@@ -186,7 +186,7 @@ Partial Public Class frmProjeto
             For intPonto = 1 To vetAnunciadoresAberto(intAnunciadorAtual).QtdePontos
                 If vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011b" Then
                     If xml.obterConfig("ShowTag") Then
-                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, 10)
+                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_B)
                     Else
                         vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Descricao, 1, 30)
                     End If
@@ -204,7 +204,7 @@ Partial Public Class frmProjeto
                     End If
                 ElseIf vetAnunciadoresAberto(intAnunciadorAtual).Modelo = "ME3011e" Then
                     If xml.obterConfig("ShowTag") Then
-                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, 10)
+                        vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Tag, 1, QTDECARACTERLINHA_E)
                     Else
                         ' ME3011e descriptions are cut at 30 characters in this mode.
                         vetLabelsAnOrdem(intPonto).Text = Mid$(PontosAberto(intAnunciadorAtual, intPonto).Descricao, 1, 30)
