@@ -83,11 +83,11 @@ Partial Public Class CustomTip
 						ByVal ImagePath As String, _
 						Optional ByVal SoundPath As String = "") As Integer
 
-		Dim ToopTip As New ToolTip
+		Dim Tip As New ToolTip
 		' Same steps as CreateTooltip, with the style, sound and image taken from the caller. The
 		' reflection read runs before On Error Resume Next, so a failure there throws to the caller.
-		Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(Codec.StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(ToopTip), System.Windows.Forms.NativeWindow)
-		Dim k2 As Integer
+		Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(Codec.StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(Tip), System.Windows.Forms.NativeWindow)
+		Dim OldTipHandle As Integer
 		Dim TitleTemp As String = SoundPath
 		Dim CaptionTemp As String = Nothing
 
@@ -100,9 +100,9 @@ Partial Public Class CustomTip
 		' Speech is one switch for every tooltip. The caption is kept on the tooltip itself and
 		' SetToolTip is not called, so the tip does not show on hover.
 		TooltipLib.SharedState.SpeechOn = Speech
-		ToopTip.Tag = Caption
+		Tip.Tag = Caption
 
-		k2 = CType(TooltipLib.SharedState.TooltipHandles(Control.Handle.ToString), Integer)
+		OldTipHandle = CType(TooltipLib.SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
 		If Err.Number <> 0 Then
 			Err.Clear()
@@ -110,14 +110,14 @@ Partial Public Class CustomTip
 
 			TooltipLib.SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-			TooltipLib.SharedState.ControlHandles.Remove(k2.ToString)
-			TooltipLib.SharedState.SpokenTexts.Remove(k2.ToString)
-			TooltipLib.SharedState.ImagePaths.Remove(k2.ToString)
-			TooltipLib.SharedState.BalloonFlags.Remove(k2.ToString)
-			TooltipLib.SharedState.SoundPaths.Remove(k2.ToString)
-			TooltipLib.SharedState.CloseOnHover.Remove(k2.ToString)
+			TooltipLib.SharedState.ControlHandles.Remove(OldTipHandle.ToString)
+			TooltipLib.SharedState.SpokenTexts.Remove(OldTipHandle.ToString)
+			TooltipLib.SharedState.ImagePaths.Remove(OldTipHandle.ToString)
+			TooltipLib.SharedState.BalloonFlags.Remove(OldTipHandle.ToString)
+			TooltipLib.SharedState.SoundPaths.Remove(OldTipHandle.ToString)
+			TooltipLib.SharedState.CloseOnHover.Remove(OldTipHandle.ToString)
 
-			ReleaseToolTip(k2)
+			ReleaseToolTip(OldTipHandle)
 		End If
 
 		Dim Framing As Integer = (GetWindowLongA(Win.Handle, -16))
@@ -191,7 +191,7 @@ Partial Public Class CustomTip
 		' The sound file goes where TooltipWindow plays it when the tip shows.
 		If Len(TitleTemp) Then TooltipLib.SharedState.SoundPaths.Add(TitleTemp, Win.Handle.ToString)
 		TooltipLib.SharedState.CloseOnHover.Add(False, Win.Handle.ToString)
-		OnDemandTips.Add(ToopTip, Win.Handle.ToString)
+		OnDemandTips.Add(Tip, Win.Handle.ToString)
 
 		If Len(TooltipLib.SharedState.SoundFile) Or TooltipLib.SharedState.SpeechOn Or Len(ImagePath) Or Len(TitleTemp) Then
 			Dim Elements As New WindowHooks.TooltipWindow(Win.Handle)
@@ -207,22 +207,22 @@ Partial Public Class CustomTip
 	''' </summary>
 	Public Function ShowToolTipCentered(ByVal Control As Control, ByVal Modal As Integer) As Boolean
 
-		Dim k2 As String
-		Dim ToopTip As ToolTip
+		Dim TipHandle As String
+		Dim Tip As ToolTip
 
 		On Error Resume Next
 
 		' The control's tooltip handle, as CreateOnDemandTooltip recorded it. Without one there is
 		' nothing to show.
-		k2 = CStr(TooltipLib.SharedState.TooltipHandles(Control.Handle.ToString))
+		TipHandle = CStr(TooltipLib.SharedState.TooltipHandles(Control.Handle.ToString))
 		If Err.Number <> 0 Then Return False
 
 		' A True entry makes TooltipWindow tear the tip down on &H84, when the pointer is over it.
-		TooltipLib.SharedState.CloseOnHover.Remove(k2)
-		TooltipLib.SharedState.CloseOnHover.Add(Modal = 0, k2)
+		TooltipLib.SharedState.CloseOnHover.Remove(TipHandle)
+		TooltipLib.SharedState.CloseOnHover.Add(Modal = 0, TipHandle)
 
-		ToopTip = CType(OnDemandTips(k2), ToolTip)
-		ToopTip.Show(CStr(ToopTip.Tag), Control, Control.Width \ 2, Control.Height \ 2)
+		Tip = CType(OnDemandTips(TipHandle), ToolTip)
+		Tip.Show(CStr(Tip.Tag), Control, Control.Width \ 2, Control.Height \ 2)
 
 		Return Err.Number = 0
 

@@ -34,11 +34,11 @@ Partial Public Class CustomTip
                         ByVal Icon As ToolTipIcon) As Integer
 
         '  First of all we create the tooltip (ToolTip window initialised with a Tooltip object).
-        Dim ToopTip As New ToolTip
+        Dim Tip As New ToolTip
         'We use reflection to get its window handle
         Dim Win As System.Windows.Forms.NativeWindow = CType( _
             GetType(System.Windows.Forms.ToolTip).GetField(StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or _
-            System.Reflection.BindingFlags.Instance).GetValue(ToopTip), _
+            System.Reflection.BindingFlags.Instance).GetValue(Tip), _
             System.Windows.Forms.NativeWindow)
         ' Defaults used when the caller gives no timing: 5000 ms until the tip hides, 1000 ms
         ' before it first shows, and 500 ms between tips as the pointer moves from one control to
@@ -46,7 +46,7 @@ Partial Public Class CustomTip
         Dim AutoPopDelay As Integer = 5000
         Dim InitialDelay As Integer = 1000
         Dim ReshowDelay As Integer = 500
-        Dim k2 As Integer
+        Dim OldTipHandle As Integer
         ' 255 is fully opaque. Only a lower value makes the layered-window step for balloons run.
         Dim Opacity As Byte = 255
         Dim StartDelay As Boolean = True
@@ -65,16 +65,16 @@ Partial Public Class CustomTip
             Icon = ToolTipIcon.balNone
         End If
         '   Assign default parameters
-        ToopTip.AutoPopDelay = AutoPopDelay
-        ToopTip.InitialDelay = InitialDelay
-        ToopTip.ReshowDelay = ReshowDelay
+        Tip.AutoPopDelay = AutoPopDelay
+        Tip.InitialDelay = InitialDelay
+        Tip.ReshowDelay = ReshowDelay
         Err.Clear()
-        ToopTip.SetToolTip(Control, Caption)
+        Tip.SetToolTip(Control, Caption)
 
         ' Looks up an earlier tooltip for this control, keyed by the control's handle string. If
         ' the lookup fails, Err is set and the branch below treats the control as having no
         ' earlier tooltip.
-        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
+        OldTipHandle = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         ' Clearing Err here keeps a failed lookup from being seen by later Err checks.
         If Err.Number <> 0 Then
@@ -85,15 +85,15 @@ Partial Public Class CustomTip
             ' tooltip.
             SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.ControlHandles.Remove(k2.ToString)
-            SharedState.SpokenTexts.Remove(k2.ToString)
-            SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.BalloonFlags.Remove(k2.ToString)
-            SharedState.SoundPaths.Remove(k2.ToString)
-            SharedState.CloseOnHover.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(OldTipHandle.ToString)
+            SharedState.SpokenTexts.Remove(OldTipHandle.ToString)
+            SharedState.ImagePaths.Remove(OldTipHandle.ToString)
+            SharedState.BalloonFlags.Remove(OldTipHandle.ToString)
+            SharedState.SoundPaths.Remove(OldTipHandle.ToString)
+            SharedState.CloseOnHover.Remove(OldTipHandle.ToString)
 
             ' The old window is released only after its entries are gone from every list.
-            ReleaseToolTip(k2)
+            ReleaseToolTip(OldTipHandle)
         End If
 
         ' Reads the current window style (-16), so the bits below are added to it rather than
@@ -201,7 +201,7 @@ Partial Public Class CustomTip
         End If
 
         ' Entries are keyed by Win.Handle.ToString, while the next call looks them up with
-        ' k2.ToString on the returned Int32. Both give the same text only while the handle fits in
+        ' OldTipHandle.ToString on the returned Int32. Both give the same text only while the handle fits in
         ' 32 bits.
         Return Win.Handle.ToInt32
 
@@ -235,15 +235,15 @@ Partial Public Class CustomTip
                         ByVal Icon As ToolTipIcon, _
                         ByVal AutoPopDelay As Integer) As Integer
 
-        Dim ToopTip As New ToolTip
+        Dim Tip As New ToolTip
         ' Same steps as the first overload, except that AutoPopDelay comes from the caller. A
         ' change to one overload has to be made in all four. The reflection read runs before On
         ' Error Resume Next, so a missing field throws to the caller.
-        Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(ToopTip), System.Windows.Forms.NativeWindow)
+        Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(Tip), System.Windows.Forms.NativeWindow)
         ' 1000 ms before the tip first shows and 500 ms between tips, as in the first overload.
         Dim InitialDelay As Integer = 1000
         Dim ReshowDelay As Integer = 500
-        Dim k2 As Integer
+        Dim OldTipHandle As Integer
         Dim Opacity As Byte = 255
         Dim StartDelay As Boolean = True
         Dim ToolTipFont As Font = Nothing
@@ -257,18 +257,18 @@ Partial Public Class CustomTip
             Icon = ToolTipIcon.balNone
         End If
         '   Assign  parameters
-        ToopTip.AutoPopDelay = AutoPopDelay
+        Tip.AutoPopDelay = AutoPopDelay
         ' ToolTip raises on a negative delay. Under On Error Resume Next that assignment is
         ' skipped and the earlier value stays.
-        ToopTip.InitialDelay = InitialDelay
-        ToopTip.ReshowDelay = ReshowDelay
+        Tip.InitialDelay = InitialDelay
+        Tip.ReshowDelay = ReshowDelay
         Err.Clear()
 
-        ToopTip.SetToolTip(Control, Caption)
+        Tip.SetToolTip(Control, Caption)
 
         ' The control's earlier tooltip, if any, is removed from every list and released before
         ' the new one is recorded.
-        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
+        OldTipHandle = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         If Err.Number <> 0 Then
             Err.Clear()
@@ -276,14 +276,14 @@ Partial Public Class CustomTip
 
             SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.ControlHandles.Remove(k2.ToString)
-            SharedState.SpokenTexts.Remove(k2.ToString)
-            SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.BalloonFlags.Remove(k2.ToString)
-            SharedState.SoundPaths.Remove(k2.ToString)
-            SharedState.CloseOnHover.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(OldTipHandle.ToString)
+            SharedState.SpokenTexts.Remove(OldTipHandle.ToString)
+            SharedState.ImagePaths.Remove(OldTipHandle.ToString)
+            SharedState.BalloonFlags.Remove(OldTipHandle.ToString)
+            SharedState.SoundPaths.Remove(OldTipHandle.ToString)
+            SharedState.CloseOnHover.Remove(OldTipHandle.ToString)
 
-            ReleaseToolTip(k2)
+            ReleaseToolTip(OldTipHandle)
         End If
 
         Dim Framing As Integer = (GetWindowLongA(Win.Handle, -16))
@@ -395,12 +395,12 @@ Partial Public Class CustomTip
                         ByVal AutoPopDelay As Integer, _
                         ByVal InitialDelay As Integer) As Integer
 
-        Dim ToopTip As New ToolTip
+        Dim Tip As New ToolTip
         ' Same steps as the first overload, with AutoPopDelay and InitialDelay from the caller and
         ' ReshowDelay fixed at 500 ms.
-        Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(ToopTip), System.Windows.Forms.NativeWindow)
+        Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(Tip), System.Windows.Forms.NativeWindow)
         Dim ReshowDelay As Integer = 500
-        Dim k2 As Integer
+        Dim OldTipHandle As Integer
         Dim Opacity As Byte = 255
         Dim StartDelay As Boolean = True
         Dim ToolTipFont As Font = Nothing
@@ -414,18 +414,18 @@ Partial Public Class CustomTip
             Icon = ToolTipIcon.balNone
         End If
         '   Assign  parameters
-        ToopTip.AutoPopDelay = AutoPopDelay
+        Tip.AutoPopDelay = AutoPopDelay
         ' A negative value makes ToolTip raise. The assignment is then skipped and the previous
         ' delay stays.
-        ToopTip.InitialDelay = InitialDelay
-        ToopTip.ReshowDelay = ReshowDelay
+        Tip.InitialDelay = InitialDelay
+        Tip.ReshowDelay = ReshowDelay
         Err.Clear()
 
-        ToopTip.SetToolTip(Control, Caption)
+        Tip.SetToolTip(Control, Caption)
 
         ' The control's earlier tooltip, if any, is removed from every list and released before
         ' the new one is recorded.
-        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
+        OldTipHandle = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         If Err.Number <> 0 Then
             Err.Clear()
@@ -433,14 +433,14 @@ Partial Public Class CustomTip
 
             SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.ControlHandles.Remove(k2.ToString)
-            SharedState.SpokenTexts.Remove(k2.ToString)
-            SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.BalloonFlags.Remove(k2.ToString)
-            SharedState.SoundPaths.Remove(k2.ToString)
-            SharedState.CloseOnHover.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(OldTipHandle.ToString)
+            SharedState.SpokenTexts.Remove(OldTipHandle.ToString)
+            SharedState.ImagePaths.Remove(OldTipHandle.ToString)
+            SharedState.BalloonFlags.Remove(OldTipHandle.ToString)
+            SharedState.SoundPaths.Remove(OldTipHandle.ToString)
+            SharedState.CloseOnHover.Remove(OldTipHandle.ToString)
 
-            ReleaseToolTip(k2)
+            ReleaseToolTip(OldTipHandle)
         End If
 
         Dim Framing As Integer = (GetWindowLongA(Win.Handle, -16))
@@ -557,11 +557,11 @@ Partial Public Class CustomTip
                         ByVal InitialDelay As Integer, _
                         ByVal ReshowDelay As Integer) As Integer
 
-        Dim ToopTip As New ToolTip
+        Dim Tip As New ToolTip
         ' Same steps as the first overload, with all three delays taken from the caller.
-        Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(ToopTip), System.Windows.Forms.NativeWindow)
+        Dim Win As System.Windows.Forms.NativeWindow = CType(GetType(System.Windows.Forms.ToolTip).GetField(StringEncoder.DecodeBase64Unicode("dwBpAG4AZABvAHcA"), System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(Tip), System.Windows.Forms.NativeWindow)
 
-        Dim k2 As Integer
+        Dim OldTipHandle As Integer
         Dim Opacity As Byte = 255
         Dim StartDelay As Boolean = True
         Dim ToolTipFont As Font = Nothing
@@ -576,18 +576,18 @@ Partial Public Class CustomTip
         End If
         '   Assign  parameters
 
-        ToopTip.AutoPopDelay = AutoPopDelay
-        ToopTip.InitialDelay = InitialDelay
+        Tip.AutoPopDelay = AutoPopDelay
+        Tip.InitialDelay = InitialDelay
         ' A negative delay makes ToolTip raise. The assignment is then skipped and the previous
         ' value stays.
-        ToopTip.ReshowDelay = ReshowDelay
+        Tip.ReshowDelay = ReshowDelay
         Err.Clear()
 
-        ToopTip.SetToolTip(Control, Caption)
+        Tip.SetToolTip(Control, Caption)
 
         ' The control's earlier tooltip, if any, is removed from every list and released before
         ' the new one is recorded.
-        k2 = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
+        OldTipHandle = CType(SharedState.TooltipHandles(Control.Handle.ToString), Integer)
 
         If Err.Number <> 0 Then
             Err.Clear()
@@ -595,14 +595,14 @@ Partial Public Class CustomTip
 
             SharedState.TooltipHandles.Remove(Control.Handle.ToString)
 
-            SharedState.ControlHandles.Remove(k2.ToString)
-            SharedState.SpokenTexts.Remove(k2.ToString)
-            SharedState.ImagePaths.Remove(k2.ToString)
-            SharedState.BalloonFlags.Remove(k2.ToString)
-            SharedState.SoundPaths.Remove(k2.ToString)
-            SharedState.CloseOnHover.Remove(k2.ToString)
+            SharedState.ControlHandles.Remove(OldTipHandle.ToString)
+            SharedState.SpokenTexts.Remove(OldTipHandle.ToString)
+            SharedState.ImagePaths.Remove(OldTipHandle.ToString)
+            SharedState.BalloonFlags.Remove(OldTipHandle.ToString)
+            SharedState.SoundPaths.Remove(OldTipHandle.ToString)
+            SharedState.CloseOnHover.Remove(OldTipHandle.ToString)
 
-            ReleaseToolTip(k2)
+            ReleaseToolTip(OldTipHandle)
         End If
 
         Dim Framing As Integer = (GetWindowLongA(Win.Handle, -16))
