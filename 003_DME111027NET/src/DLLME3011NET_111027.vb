@@ -35,7 +35,7 @@ Partial Public Class DLLME3011NET_111027
     Public Shared Function AbrirPortaComunicacao(ByRef vetAnunciadores() As Object)
         Dim i As Integer = 0
         Dim j As Integer = 0
-        Dim mensagem As String
+        Dim strPorta As String
 
         Try
             indx = 0
@@ -109,7 +109,7 @@ Partial Public Class DLLME3011NET_111027
                 End With
 
                 ' The name is saved before Open so the catch block can report which port failed.
-                mensagem = _vetAnunciadores(i).PortaComunicacao
+                strPorta = _vetAnunciadores(i).PortaComunicacao
 
                 moRS232.Open()
 
@@ -132,7 +132,7 @@ ProxNavega:
                 End Try
             Next i
             ' The port name travels in HelpLink, and Throw keeps the original stack.
-            exp.HelpLink = mensagem
+            exp.HelpLink = strPorta
             Throw
         End Try
 
