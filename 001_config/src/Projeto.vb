@@ -133,7 +133,6 @@ Public Class Projeto
 		[Global].frmPrincipalEX.mnuItIdioma.Enabled = False
 		[Global].frmPrincipalEX.TBBtNovo.Enabled = False
 		[Global].frmPrincipalEX.TBBtAbrir.Enabled = False
-		[Global].frmPrincipalEX.TBBtSalvar.Enabled = ([Global].UsuarioAtual.SalvarProjeto = 1)
 		[Global].frmPrincipalEX.TBBtFechar.Enabled = True
 		
 		If [Global].UsuarioAtual.EntrarModoConfig = 1 Then
