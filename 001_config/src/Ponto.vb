@@ -37,7 +37,7 @@ Public Class Ponto
                    ByVal ModoISA As Integer, _
                    ByVal Atividade As Integer, _
                    ByVal SireneInterna As Integer, _
-                   ByVal Filtro As Integer, _
+                   ByVal Filtro As Double, _
                    ByVal Prescaler As Integer, _
                    ByVal Ton As Integer, _
                    ByVal Toff As Integer, _

@@ -193,9 +193,12 @@ Public Class ProjetoTests
         NovoProjeto("Usina", "btCriarAbrir", {"Sala", "ME3011b", "4v x 4h"})
         Dim intId As Integer = [Global].vetAnunciadores(0).IDAnunciador
         [Global].PontosAberto(0, 3).Tag = "BOMBA 3"
+        [Global].PontosAberto(0, 3).Filtro = 2.5
         BotaoBarra("TBBtSalvar")
         EsperarSalvar()
         Assert.Equal("BOMBA 3", TagGravada("Usina", intId, 3))
+        ' The saved set keeps the b panel's filter in steps of 2.5 ms.
+        Assert.Equal(2.5, [Global].Pontos(0, 3).Filtro)
 
         ' Exit goes through the project window's Closing: Cancel keeps the program and project.
         resp.Botao = "Cancel"
