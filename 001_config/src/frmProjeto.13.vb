@@ -367,7 +367,7 @@ Partial Public Class frmProjeto
         If carregadoForm Then
 
             frmElementosFormacaoDisponivel = New frmConfiguraFormacao3011d(Me.lblCurrentFormation.Text)
-            frmElementosFormacaoDisponivel.ShowDialog()
+            If frmElementosFormacaoDisponivel.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             ' The formation is built as "first|second|...", using the text before the first space
             ' of the combo and of each list item. For example, "A1 x" and items "B2 y" and "C3 z"
