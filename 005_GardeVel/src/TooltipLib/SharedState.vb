@@ -41,6 +41,8 @@ Namespace TooltipLib
 		Public Declare Function LoadImageA Lib "user32" Alias "LoadImageA" (ByVal p0 As Integer, ByVal p1 As String, ByVal p2 As Integer, ByVal p3 As Integer, ByVal p4 As Integer, ByVal p5 As Integer) As Integer
 		Public Declare Function DrawIconEx Lib "user32" Alias "DrawIconEx" (ByVal p0 As Integer, ByVal p1 As Integer, ByVal p2 As Integer, ByVal p3 As Integer, ByVal p4 As Integer, ByVal p5 As Integer, ByVal p6 As Integer, ByVal p7 As Integer, ByVal p8 As Integer) As Integer
 		Public Declare Function GetDC Lib "user32" Alias "GetDC" (ByVal p0 As Integer) As Integer
+		Public Declare Function ReleaseDC Lib "user32" Alias "ReleaseDC" (ByVal p0 As Integer, ByVal p1 As Integer) As Integer
+		Public Declare Function DestroyIcon Lib "user32" Alias "DestroyIcon" (ByVal p0 As Integer) As Integer
 		Private Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal p0 As String, ByVal p1 As Integer) As Integer
 
 

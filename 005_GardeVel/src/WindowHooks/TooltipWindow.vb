@@ -87,8 +87,11 @@ Partial Friend Class TooltipWindow
 									space = 20 'default
 								End If
 							End If
-							' draw icon
-							hd = TooltipLib.SharedState.DrawIconEx(TooltipLib.SharedState.GetDC(m.HWnd.ToInt32), 10, 10 + space, Icon, 0, 0, 0, 0, TooltipLib.SharedState.SoundSync Or TooltipLib.SharedState.SoundLoop)
+							' draw icon; the window's device context and the loaded icon are given back after it
+							Dim hdc As Integer = TooltipLib.SharedState.GetDC(m.HWnd.ToInt32)
+							hd = TooltipLib.SharedState.DrawIconEx(hdc, 10, 10 + space, Icon, 0, 0, 0, 0, TooltipLib.SharedState.SoundSync Or TooltipLib.SharedState.SoundLoop)
+							Call TooltipLib.SharedState.ReleaseDC(m.HWnd.ToInt32, hdc)
+							Call TooltipLib.SharedState.DestroyIcon(Icon)
 						End If
 					End If
 					' Set even when no path or image was found, so the lookup is not repeated on
